@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Opt_0210 As System.Windows.Forms.RadioButton
+    Friend WithEvents Gpb_0203 As System.Windows.Forms.GroupBox
+    Friend WithEvents Opt_0207 As System.Windows.Forms.RadioButton
+    Friend WithEvents Opt_0208 As System.Windows.Forms.RadioButton
+    Friend WithEvents Pic_0202 As System.Windows.Forms.PictureBox
+    Friend WithEvents Pic_0201 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Txt_0350 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0349 As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_0307 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_0303 As System.Windows.Forms.Label
+    Friend WithEvents Txt_0348 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0347 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0346 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0345 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0344 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0343 As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_0302 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents Opt_0304 As System.Windows.Forms.RadioButton
+    Friend WithEvents Opt_0303 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Opt_0302 As System.Windows.Forms.RadioButton
+    Friend WithEvents Opt_0301 As System.Windows.Forms.RadioButton
+    Friend WithEvents Lbl_0301 As System.Windows.Forms.Label
+    Friend WithEvents Txt_0342 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0341 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0340 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0339 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0338 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0337 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0336 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0335 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0334 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0333 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0332 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_0331 As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Gpb_gm0028 As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Pic_01 As PictureBox
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents Btn_0201 As Button
+    Friend WithEvents Btn_0202 As Button
+    Friend WithEvents Btn_0203 As Button
+    Friend WithEvents Btn_0204 As Button
+    Friend WithEvents Btn_0205 As Button
+    Friend WithEvents Btn_0206 As Button
+    Friend WithEvents Btn_0207 As Button
+    Friend WithEvents Btn_0301 As Button
+    Friend WithEvents Btn_0302 As Button
+    Friend WithEvents Btn_0601 As Button
+    Friend WithEvents Btn_0602 As Button
+    Friend WithEvents Btn_0701 As Button
+    Friend WithEvents Btn_0702 As Button
+    Friend WithEvents Btn_0703 As Button
+    Friend WithEvents Btn_0704 As Button
+    Friend WithEvents Tab_08 As TabControl
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents GroupBox27 As GroupBox
+    Friend WithEvents GroupBox28 As GroupBox
+    Friend WithEvents GroupBox10 As GroupBox
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents Txt_0856 As TextBox
+    Friend WithEvents Txt_0855 As TextBox
+    Friend WithEvents Txt_0854 As TextBox
+    Friend WithEvents Txt_0853 As TextBox
+    Friend WithEvents Txt_0852 As TextBox
+    Friend WithEvents Txt_0851 As TextBox
+    Friend WithEvents Txt_0850 As TextBox
+    Friend WithEvents Txt_0849 As TextBox
+    Friend WithEvents Txt_0848 As TextBox
+    Friend WithEvents Txt_0847 As TextBox
+    Friend WithEvents Txt_0846 As TextBox
+    Friend WithEvents Txt_0845 As TextBox
+    Friend WithEvents Txt_0844 As TextBox
+    Friend WithEvents Txt_0843 As TextBox
+    Friend WithEvents Txt_0842 As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents Label61 As Label
+    Friend WithEvents Label65 As Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label62 As Label
+    Friend WithEvents Label63 As Label
+    Friend WithEvents Label64 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents Label48 As Label
+    Friend WithEvents Label42 As Label
+    Friend WithEvents Txt_0813 As TextBox
+    Friend WithEvents Txt_0812 As TextBox
+    Friend WithEvents Txt_0811 As TextBox
+    Friend WithEvents Txt_0810 As TextBox
+    Friend WithEvents Txt_0809 As TextBox
+    Friend WithEvents Txt_0808 As TextBox
+    Friend WithEvents Txt_0807 As TextBox
+    Friend WithEvents Txt_0806 As TextBox
+    Friend WithEvents Txt_0805 As TextBox
+    Friend WithEvents Txt_0804 As TextBox
+    Friend WithEvents Txt_0803 As TextBox
+    Friend WithEvents Txt_0802 As TextBox
+    Friend WithEvents Txt_0801 As TextBox
+    Friend WithEvents Label86 As Label
+    Friend WithEvents Label87 As Label
+    Friend WithEvents Label88 As Label
+    Friend WithEvents Label89 As Label
+    Friend WithEvents Label90 As Label
+    Friend WithEvents Label91 As Label
+    Friend WithEvents Btn_0208 As Button
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents 結果ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents 実行ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 全表示ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents よくあるご質問ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 基本条件ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 上部工ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 改良体ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 地表面ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 支持層ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 土圧作用ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 寸法線ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 部分係数ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Txt_0101 As TextBox
+    Friend WithEvents Label68 As Label
+    Friend WithEvents Label67 As Label
+    Friend WithEvents Label66 As Label
+    Friend WithEvents Label40 As Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents オプションToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 表示ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents データ入力ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 安定計算ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F_ToolStripMenuItem00 As ToolStripMenuItem
+    Friend WithEvents MenuItem_New As ToolStripMenuItem
+    Friend WithEvents MenuItem_Open As ToolStripMenuItem
+    Friend WithEvents MenuItem_Save As ToolStripMenuItem
+    Friend WithEvents MenuItem_SaveAs As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents MenuItem_Print As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents MenuItem_RecentFile00 As ToolStripMenuItem
+    Friend WithEvents MenuItem_RecentFile01 As ToolStripMenuItem
+    Friend WithEvents MenuItem_RecentFile02 As ToolStripMenuItem
+    Friend WithEvents MenuItem_RecentFile03 As ToolStripMenuItem
+    Friend WithEvents MenuItem_RecentFile04 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents MenuItem_Exit As ToolStripMenuItem
+    Friend WithEvents F_ToolStripMenuItem03 As ToolStripMenuItem
+    Friend WithEvents MenuItem_HelpM As ToolStripMenuItem
+    Friend WithEvents MenuItem_HelpN As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents MenuItem_HelpV As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents MenuItem_UserPage As ToolStripMenuItem
+    Friend WithEvents MenuItem_RevRec As ToolStripMenuItem
+    Friend WithEvents MenuItem_Update As ToolStripMenuItem
+    Friend WithEvents MenuItem_NewVer As ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Friend WithEvents ToolStripButton2 As ToolStripButton
+    Friend WithEvents ToolStripButton3 As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ToolStripButton4 As ToolStripButton
+    Friend WithEvents ToolStripButton5 As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripButton7 As ToolStripButton
+    Friend WithEvents ToolStripButton8 As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents ToolStripButton6 As ToolStripButton
+    Friend WithEvents ToolStripButton11 As ToolStripButton
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents Tab_01 As TabControl
+    Friend WithEvents Tab_P000 As TabPage
+    Friend WithEvents Gpb_gm0026 As GroupBox
+    Friend WithEvents Opt_0107 As RadioButton
+    Friend WithEvents Opt_0106 As RadioButton
+    Friend WithEvents Pic_gm0000 As PictureBox
+    Friend WithEvents Gpb_gm0006 As GroupBox
+End Class
