@@ -28,7 +28,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Opt_0101_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Opt_0101_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opt_0101.CheckedChanged
         If Opt_0101.Checked = True Then
             Gpb_0101.Enabled = False
             Gpb_0102.Enabled = False
@@ -87,7 +87,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub eve_0101(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub eve_0101(ByVal sender As Object, ByVal e As System.EventArgs) Handles Opt_0103.CheckedChanged, Opt_0104.CheckedChanged, Opt_0105.CheckedChanged
         ' Only Opt_0105 enables Txt_0101. Every other sender enables Txt_0103 instead.
         If sender Is Opt_0105 Then
             Txt_0101.Enabled = True
@@ -113,7 +113,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Gpb_0201_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Gpb_0201_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Gpb_0201.MouseMove
         Pic_0202.Visible = True
         Pic_0201.Visible = False
     End Sub
@@ -123,7 +123,7 @@ Partial Public Class Form1
         Pic_0201.Visible = True
     End Sub
 
-    Private Sub Chk_0201_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Chk_0201_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chk_0201.CheckedChanged
         ' This one check box enables or disables the whole dependent group together.
         If Chk_0201.Checked = True Then
             Gpb_0201.Enabled = True
@@ -167,7 +167,7 @@ Partial Public Class Form1
         Pic_01.Location = New Point(6, 92)
     End Sub
 
-    Private Sub e_click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub e_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tsb_01.Click, Tsb_02.Click, Tsb_03.Click, Tsb_04.Click, Tsb_05.Click, Tsb_06.Click, Tsb_07.Click, Tsb_08.Click
         '表示状態の初期化
         Tab_01.Visible = False
         Tab_08.Visible = False
@@ -842,6 +842,15 @@ Partial Public Class Form1
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub hontai_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+    End Sub
+
+    Private Sub kairyou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+    End Sub
+
+    Private Sub sunpou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
     End Sub
 
 End Class

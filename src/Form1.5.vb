@@ -602,7 +602,7 @@ ST_DIR:
         Select_Mode = False
     End Sub
 
-    Private Sub Txt_0202_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Txt_0202_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_0202.LostFocus, Txt_0203.LostFocus, Txt_0204.LostFocus, Txt_0205.LostFocus
         Dim txt As TextBox = sender
         txt.Text = Format(Val(txt.Text), "0.00")
         Select_Mode = False
@@ -728,7 +728,7 @@ ST_DIR:
 
     End Sub
 
-    Private Sub Opt_0201_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub Opt_0201_CheckedChanged(sender As Object, e As EventArgs) Handles Opt_0201.CheckedChanged
         If Opt_0201.Checked = True Then
             Txt_0205.Enabled = True
         Else

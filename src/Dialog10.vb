@@ -1,0 +1,3 @@
+Public Class Dialog10
+    Inherits Dialog11
+End Class

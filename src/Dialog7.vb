@@ -1,0 +1,3 @@
+Public Class Dialog7
+    Inherits System.Windows.Forms.Form
+End Class

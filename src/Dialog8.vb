@@ -1,0 +1,3 @@
+Public Class Dialog8
+    Inherits System.Windows.Forms.Form
+End Class
