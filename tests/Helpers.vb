@@ -1,0 +1,42 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+'テスト共通: プログラムと同じ順で Form1 を作り、非公開ハンドラーを呼ぶ
+Public Module Helpers
+    ' プログラムのフォルダー (CDM_DAT.CST と各EXEがある)
+    Public ReadOnly ProgramDir As String = Path.GetDirectoryName(GetType(Form1).Assembly.Location)
+
+    ' Sub Main と同じ開始: CDMB_PATH, ChDir, SystemVer, 表示 (Load と Shown が走る)
+    Public Function StartForm() As Form1
+        CDMB_PATH = ProgramDir
+        ChDir(CDMB_PATH)
+        SystemVer = "3.0.0"
+        Dim f As New Form1
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ' 非公開メソッドを呼ぶ
+    Public Function CallPrivate(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Return m.Invoke(target, args)
+    End Function
+
+    ' 表示中のモーダルダイアログを探して閉じる (ShowDialog の前に予約する)
+    Public Sub WhenDialogShows(Of T As Form)(ByVal act As Action(Of T))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                For Each frm As Form In Application.OpenForms
+                                    If TypeOf frm Is T AndAlso frm.Visible Then
+                                        tm.Stop()
+                                        tm.Dispose()
+                                        act(DirectCast(frm, T))
+                                        Exit Sub
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+    End Sub
+End Module
