@@ -769,6 +769,9 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub kairyou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+    End Sub
+
     ''' <summary>
     ''' These buttons only set the prompt. The chosen action takes effect on a later click in
     ''' Pic_01.
@@ -800,6 +803,9 @@ Partial Public Class Form1
         If sender Is Btn_0207 Then  'No位置移動
             ToolStripStatusLabel1.Text = "No位置を移動する壁体ブロックを選択してください。"
         End If
+    End Sub
+
+    Private Sub sunpou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
     End Sub
 
     Private Sub Pic_01_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_01.MouseDown
@@ -845,12 +851,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub hontai_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
-    End Sub
-
-    Private Sub kairyou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
-    End Sub
-
-    Private Sub sunpou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
     End Sub
 
 End Class
