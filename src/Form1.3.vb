@@ -396,6 +396,123 @@ Partial Public Class Form1
 
 	End Sub
 
+    ''' <summary>
+    ''' set_sekkei_jk の逆: 入力欄とオプションを cinf, cork, canz, csnd, cgai, csin, nami に戻し、
+    ''' チェックされた荷重ケースから cinf.kt と cinf.kj を求める (.cj3 の読込と同じ規則)。
+    ''' </summary>
+    Private Sub put_sekkei_jk()
+        Dim i, j As Integer
+
+        cinf.gyoumu = Trim(Txt_0120.Text)
+        cinf.kijyun = IIf(Opt_0101.Checked, 0, 1)
+        ' Tp 3 も Opt_0103 で表示されるので、Opt_0103 のときは 3 を残す
+        If Opt_0103.Checked And cinf.Tp <> 3 Then cinf.Tp = 0
+        If Opt_0104.Checked Then cinf.Tp = 1
+        If Opt_0105.Checked Then cinf.Tp = 2
+        cinf.ap = Val(Txt_0101.Text)
+        cork.skyoudo(0) = Val(Txt_0102.Text)
+        cork.danmen = Val(Txt_0103.Text)
+        canz(0).katudou = Val(Txt_0105.Text)
+        canz(1).katudou = Val(Txt_0106.Text)
+        canz(0).tentou = Val(Txt_0107.Text)
+        canz(1).tentou = Val(Txt_0108.Text)
+        canz(0).sijiryoku = Val(Txt_0109.Text)
+        canz(1).sijiryoku = Val(Txt_0110.Text)
+        canz(0).sijiryoku2 = Val(Txt_0111.Text)
+        canz(1).sijiryoku2 = Val(Txt_0112.Text)
+        canz(0).nukedasi = Val(Txt_0113.Text)
+        canz(1).nukedasi = Val(Txt_0114.Text)
+        cinf.m_tani = Val(Txt_0104.Text)
+        cinf.n_kijyun = Val(Txt_0119.Text)
+        cinf.Sk = IIf(Opt_0106.Checked, 0, 1)
+        cinf.nk = IIf(Chk_0102.Checked, 0, 1)
+        cinf.en = IIf(Chk_0101.Checked, 0, 1)
+        cinf.wtl(0) = Val(Txt_0115.Text)
+        cinf.wtl(1) = Val(Txt_0116.Text)
+        cinf.wtl(2) = Val(Txt_0117.Text)
+        cinf.wtl(3) = Val(Txt_0118.Text)
+        cinf.wtl_name(0) = Trim(Txt_0130.Text)
+        cinf.wtl_name(1) = Trim(Txt_0131.Text)
+        cinf.wtl_name(2) = Trim(Txt_0132.Text)
+        cinf.wtl_name(3) = Trim(Txt_0133.Text)
+        cinf.ks(0, 0) = IIf(Chk_0103.Checked, 0, 1)
+        cinf.ks(0, 1) = IIf(Chk_0104.Checked, 0, 1)
+        cinf.ks(0, 2) = IIf(Chk_0105.Checked, 0, 1)
+        cinf.ks(0, 3) = IIf(Chk_0106.Checked, 0, 1)
+        cinf.ks(1, 0) = IIf(Chk_0107.Checked, 0, 1)
+        cinf.ks(1, 1) = IIf(Chk_0108.Checked, 0, 1)
+        cinf.ks(1, 2) = IIf(Chk_0109.Checked, 0, 1)
+        cinf.ks(1, 3) = IIf(Chk_0110.Checked, 0, 1)
+        cinf.ks(2, 0) = IIf(Chk_0111.Checked, 0, 1)
+        cinf.ks(2, 1) = IIf(Chk_0112.Checked, 0, 1)
+        cinf.ks(2, 2) = IIf(Chk_0113.Checked, 0, 1)
+        cinf.ks(2, 3) = IIf(Chk_0114.Checked, 0, 1)
+        cinf.ks(3, 0) = IIf(Chk_0115.Checked, 0, 1)
+        cinf.ks(3, 1) = IIf(Chk_0116.Checked, 0, 1)
+        cinf.ks(3, 2) = IIf(Chk_0117.Checked, 0, 1)
+        cinf.ks(3, 3) = IIf(Chk_0118.Checked, 0, 1)
+        ' kt(i) は潮位 i のどれかのケースを計算するとき 0、kj(j) はケース 2j, 2j+1 のどれかを計算するとき 0
+        For i = 0 To 3
+            cinf.kt(i) = IIf(cinf.ks(i, 0) = 0 Or cinf.ks(i, 1) = 0 Or cinf.ks(i, 2) = 0 Or cinf.ks(i, 3) = 0, 0, 1)
+        Next
+        For j = 0 To 1
+            cinf.kj(j) = 1
+            For i = 0 To 3
+                If cinf.ks(i, 2 * j) = 0 Or cinf.ks(i, 2 * j + 1) = 0 Then cinf.kj(j) = 0
+            Next
+        Next
+
+        csnd.sekkei = Val(Txt_0202.Text)
+        csnd.kansei = Val(Txt_0203.Text)
+        csnd.kansei_CDM = Val(Txt_0204.Text)
+        If Opt_0201.Checked Then csnd.ws = 0
+        If Opt_0202.Checked Then csnd.ws = 1
+        If Opt_0203.Checked Then csnd.ws = 2
+        If Opt_0204.Checked Then csnd.ws = 3
+        csnd.suityuu = Val(Txt_0205.Text)
+        csnd.Sk = IIf(Opt_0207.Checked, 0, 1)
+        If Opt_0210.Checked Then csnd.Hk = 0
+        If Opt_0209.Checked Then csnd.Hk = 1
+        If Opt_0211.Checked Then csnd.Hk = 2
+        If Opt_0212.Checked Then csnd.Hk = 3
+        csnd.Nd_sw1 = IIf(Chk_0204.Checked, 1, 0)
+        csnd.Nd_sw2 = IIf(Chk_0205.Checked, 1, 0)
+
+        cgai(0).No(0).meisyou = Trim(Txt_0301.Text)
+        cgai(0).No(0).entyoku = Val(Txt_0302.Text)
+        cgai(0).No(0).suihei = Val(Txt_0303.Text)
+        cgai(0).No(0).xx = Val(Txt_0304.Text)
+        cgai(0).No(0).yy = Val(Txt_0305.Text)
+        cgai(0).No(1).meisyou = Trim(Txt_0306.Text)
+        cgai(0).No(1).entyoku = Val(Txt_0307.Text)
+        cgai(0).No(1).suihei = Val(Txt_0308.Text)
+        cgai(0).No(1).xx = Val(Txt_0309.Text)
+        cgai(0).No(1).yy = Val(Txt_0310.Text)
+        cgai(0).No(2).meisyou = Trim(Txt_0311.Text)
+        cgai(0).No(2).entyoku = Val(Txt_0312.Text)
+        cgai(0).No(2).suihei = Val(Txt_0313.Text)
+        cgai(0).No(2).xx = Val(Txt_0314.Text)
+        cgai(0).No(2).yy = Val(Txt_0315.Text)
+        cgai(1).No(0).meisyou = Trim(Txt_0316.Text)
+        cgai(1).No(0).entyoku = Val(Txt_0317.Text)
+        cgai(1).No(0).suihei = Val(Txt_0318.Text)
+        cgai(1).No(0).xx = Val(Txt_0319.Text)
+        cgai(1).No(0).yy = Val(Txt_0320.Text)
+        cgai(1).No(1).meisyou = Trim(Txt_0321.Text)
+        cgai(1).No(1).entyoku = Val(Txt_0322.Text)
+        cgai(1).No(1).suihei = Val(Txt_0323.Text)
+        cgai(1).No(1).xx = Val(Txt_0324.Text)
+        cgai(1).No(1).yy = Val(Txt_0325.Text)
+        cgai(1).No(2).meisyou = Trim(Txt_0326.Text)
+        cgai(1).No(2).entyoku = Val(Txt_0327.Text)
+        cgai(1).No(2).suihei = Val(Txt_0328.Text)
+        cgai(1).No(2).xx = Val(Txt_0329.Text)
+        cgai(1).No(2).yy = Val(Txt_0330.Text)
+
+        ' 表示中の潮位タブの波圧欄 (タブを離れるときと同じ)
+        Call Tab_0101_Deselected(Tab_0101, New TabControlEventArgs(Tab_0101.SelectedTab, Tab_0101.SelectedIndex, TabControlAction.Deselected))
+    End Sub
+
 	''' <summary>
 	''' Returns the leading part of strInput whose Shift_JIS encoding fits in intLen bytes, backing
 	''' off one byte when the cut splits a two-byte character.

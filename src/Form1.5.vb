@@ -633,6 +633,16 @@ ST_DIR:
         End If
     End Sub
 
+    ''' <summary>
+    ''' メニューアイコン設定: ライセンスが無い (NetMode &lt; 0 又は SP_MODE &lt;= 0) 場合、安定計算のメニューと
+    ''' 計算ボタンを使用不可にする。
+    ''' </summary>
+    Private Sub Sp_Pro_Menu_Check()
+        Dim licensed As Boolean = NetMode >= 0 And SP_MODE > 0
+        安定計算ToolStripMenuItem.Enabled = licensed
+        ToolStripButton4.Enabled = licensed
+    End Sub
+
     Private Sub Form1_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' Acts only when WindowState changes, such as maximize or restore, which do not raise
         ' ResizeEnd. Setting Width below raises SizeChanged again, but the state is unchanged, so

@@ -28,12 +28,4 @@ Partial Public Class Form1
         Private kuutyuu As Double
         Private suityuu As Double
     End Structure
-    Private Sub put_sekkei_jk()
-    End Sub
-    Private Sub set_keisuu_jk()
-    End Sub
-    Private Sub Sp_Pro_Menu_Check()
-    End Sub
-    Private Sub InitializeComponent()
-    End Sub
 End Class
