@@ -53,7 +53,7 @@ Partial Public Class Form1
         Dim cp As Process
 
         ' Relative to CDMB_PATH, made current above.
-        cp = Process.Start("AutoVerUp.exe ")
+        cp = Process.Start("AutoVerUp.exe")
 
         Do
             If cp.HasExited Then
