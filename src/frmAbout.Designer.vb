@@ -42,14 +42,14 @@ Partial Class frmAbout
         '
         'Lbl_License
         '
+        Me.Lbl_License.AutoSize = True
         Me.Lbl_License.Location = New System.Drawing.Point(26, 88)
         Me.Lbl_License.Name = "Lbl_License"
-        Me.Lbl_License.Size = New System.Drawing.Size(340, 60)
         '
         'OK_Button
         '
         Me.OK_Button.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.OK_Button.Location = New System.Drawing.Point(286, 156)
+        Me.OK_Button.Location = New System.Drawing.Point(286, 166)
         Me.OK_Button.Name = "OK_Button"
         Me.OK_Button.Size = New System.Drawing.Size(80, 26)
         Me.OK_Button.TabIndex = 0
@@ -59,7 +59,7 @@ Partial Class frmAbout
         '
         Me.AcceptButton = Me.OK_Button
         Me.CancelButton = Me.OK_Button
-        Me.ClientSize = New System.Drawing.Size(390, 196)
+        Me.ClientSize = New System.Drawing.Size(390, 206)
         Me.Controls.Add(Me.Lbl_Name)
         Me.Controls.Add(Me.Lbl_Ver)
         Me.Controls.Add(Me.Lbl_License)
