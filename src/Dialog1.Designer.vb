@@ -77,14 +77,14 @@ Partial Class Dialog1
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.RowCount = 1
         Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(195, 34)
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(216, 44)
         Me.TableLayoutPanel1.TabIndex = 100
         '
         'OK_Button
         '
         Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.OK_Button.Name = "OK_Button"
-        Me.OK_Button.Size = New System.Drawing.Size(89, 26)
+        Me.OK_Button.Size = New System.Drawing.Size(100, 36)
         Me.OK_Button.TabIndex = 0
         Me.OK_Button.Text = "OK"
         '
@@ -93,7 +93,7 @@ Partial Class Dialog1
         Me.Cancel_Button.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Cancel_Button.Name = "Cancel_Button"
-        Me.Cancel_Button.Size = New System.Drawing.Size(89, 26)
+        Me.Cancel_Button.Size = New System.Drawing.Size(100, 36)
         Me.Cancel_Button.TabIndex = 1
         Me.Cancel_Button.Text = "キャンセル"
         '
@@ -101,14 +101,14 @@ Partial Class Dialog1
         '
         Me.Label1.Location = New System.Drawing.Point(18, 21)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(220, 20)
+        Me.Label1.AutoSize = True
         Me.Label1.Text = "支持層の土質"
         '
         'Opt_0101
         '
         Me.Opt_0101.Location = New System.Drawing.Point(240, 18)
         Me.Opt_0101.Name = "Opt_0101"
-        Me.Opt_0101.Size = New System.Drawing.Size(90, 24)
+        Me.Opt_0101.Size = New System.Drawing.Size(90, 34)
         Me.Opt_0101.TabIndex = 0
         Me.Opt_0101.Text = "砂質土"
         '
@@ -116,7 +116,7 @@ Partial Class Dialog1
         '
         Me.Opt_0102.Location = New System.Drawing.Point(330, 18)
         Me.Opt_0102.Name = "Opt_0102"
-        Me.Opt_0102.Size = New System.Drawing.Size(90, 24)
+        Me.Opt_0102.Size = New System.Drawing.Size(90, 34)
         Me.Opt_0102.TabIndex = 1
         Me.Opt_0102.Text = "粘性土"
         '
@@ -124,7 +124,7 @@ Partial Class Dialog1
         '
         Me.Label2.Location = New System.Drawing.Point(18, 57)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(220, 20)
+        Me.Label2.AutoSize = True
         Me.Label2.Text = "単位体積重量 γ (kN/m3)"
         '
         'Txt_0101
@@ -139,7 +139,7 @@ Partial Class Dialog1
         '
         Me.Label3.Location = New System.Drawing.Point(18, 91)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(220, 20)
+        Me.Label3.AutoSize = True
         Me.Label3.Text = "形状係数 β"
         '
         'Txt_0102
@@ -154,7 +154,7 @@ Partial Class Dialog1
         '
         Me.Label4.Location = New System.Drawing.Point(18, 125)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(220, 20)
+        Me.Label4.AutoSize = True
         Me.Label4.Text = "N値"
         '
         'Txt_0103
@@ -169,7 +169,7 @@ Partial Class Dialog1
         '
         Me.Label5.Location = New System.Drawing.Point(18, 159)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(220, 20)
+        Me.Label5.AutoSize = True
         Me.Label5.Text = "ns"
         '
         'Txt_0104
@@ -184,7 +184,7 @@ Partial Class Dialog1
         '
         Me.Label6.Location = New System.Drawing.Point(18, 193)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(220, 20)
+        Me.Label6.AutoSize = True
         Me.Label6.Text = "粘着力 c (kN/m2)"
         '
         'Txt_0105
@@ -199,8 +199,8 @@ Partial Class Dialog1
         '
         Me.Label7.Location = New System.Drawing.Point(18, 227)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(220, 20)
-        Me.Label7.Text = "粘着力の深さ方向の増加率 (kN/m3)"
+        Me.Label7.AutoSize = True
+        Me.Label7.Text = "粘着力の増加勾配 (kN/m3)"
         '
         'Txt_0106
         '
@@ -214,35 +214,35 @@ Partial Class Dialog1
         '
         Me.Label8.Location = New System.Drawing.Point(450, 21)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(110, 20)
+        Me.Label8.AutoSize = True
         Me.Label8.Text = "内部摩擦角"
         '
         'Label9
         '
         Me.Label9.Location = New System.Drawing.Point(560, 21)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(80, 20)
+        Me.Label9.AutoSize = True
         Me.Label9.Text = "φ (度)"
         '
         'Label10
         '
         Me.Label10.Location = New System.Drawing.Point(645, 21)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(80, 20)
+        Me.Label10.AutoSize = True
         Me.Label10.Text = "Nγ"
         '
         'Label11
         '
         Me.Label11.Location = New System.Drawing.Point(730, 21)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(80, 20)
+        Me.Label11.AutoSize = True
         Me.Label11.Text = "Nq"
         '
         'Label12
         '
         Me.Label12.Location = New System.Drawing.Point(450, 57)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(110, 20)
+        Me.Label12.AutoSize = True
         Me.Label12.Text = "第1組"
         '
         'Txt_0107
@@ -273,7 +273,7 @@ Partial Class Dialog1
         '
         Me.Label13.Location = New System.Drawing.Point(450, 91)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(110, 20)
+        Me.Label13.AutoSize = True
         Me.Label13.Text = "第2組"
         '
         'Txt_0110
@@ -304,7 +304,7 @@ Partial Class Dialog1
         '
         Me.Label14.Location = New System.Drawing.Point(450, 125)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(195, 20)
+        Me.Label14.AutoSize = True
         Me.Label14.Text = "摩擦係数 μ"
         '
         'Txt_0113
@@ -319,15 +319,15 @@ Partial Class Dialog1
         '
         Me.Chk_0101.Location = New System.Drawing.Point(730, 122)
         Me.Chk_0101.Name = "Chk_0101"
-        Me.Chk_0101.Size = New System.Drawing.Size(90, 24)
+        Me.Chk_0101.Size = New System.Drawing.Size(130, 34)
         Me.Chk_0101.TabIndex = 15
-        Me.Chk_0101.Text = "Kt"
+        Me.Chk_0101.Text = "スイッチ Kt"
         '
         'Label15
         '
         Me.Label15.Location = New System.Drawing.Point(450, 159)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(195, 20)
+        Me.Label15.AutoSize = True
         Me.Label15.Text = "係数 (Sk)"
         '
         'Txt_0114
@@ -342,15 +342,15 @@ Partial Class Dialog1
         '
         Me.Chk_0102.Location = New System.Drawing.Point(730, 156)
         Me.Chk_0102.Name = "Chk_0102"
-        Me.Chk_0102.Size = New System.Drawing.Size(90, 24)
+        Me.Chk_0102.Size = New System.Drawing.Size(130, 34)
         Me.Chk_0102.TabIndex = 17
-        Me.Chk_0102.Text = "Sk"
+        Me.Chk_0102.Text = "スイッチ Sk"
         '
         'Label16
         '
         Me.Label16.Location = New System.Drawing.Point(450, 193)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(195, 20)
+        Me.Label16.AutoSize = True
         Me.Label16.Text = "摩擦係数 μ (UK)"
         '
         'Txt_0115
@@ -365,23 +365,23 @@ Partial Class Dialog1
         '
         Me.Chk_0103.Location = New System.Drawing.Point(730, 190)
         Me.Chk_0103.Name = "Chk_0103"
-        Me.Chk_0103.Size = New System.Drawing.Size(90, 24)
+        Me.Chk_0103.Size = New System.Drawing.Size(130, 34)
         Me.Chk_0103.TabIndex = 19
-        Me.Chk_0103.Text = "Tp1_sw"
+        Me.Chk_0103.Text = "スイッチ Tp1"
         '
         'Chk_0104
         '
         Me.Chk_0104.Location = New System.Drawing.Point(450, 224)
         Me.Chk_0104.Name = "Chk_0104"
-        Me.Chk_0104.Size = New System.Drawing.Size(110, 24)
+        Me.Chk_0104.Size = New System.Drawing.Size(150, 34)
         Me.Chk_0104.TabIndex = 20
-        Me.Chk_0104.Text = "e_sw"
+        Me.Chk_0104.Text = "スイッチ e"
         '
         'Dialog1
         '
         Me.AcceptButton = Me.OK_Button
         Me.CancelButton = Me.Cancel_Button
-        Me.ClientSize = New System.Drawing.Size(847, 312)
+        Me.ClientSize = New System.Drawing.Size(868, 322)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Opt_0101)
         Me.Controls.Add(Me.Opt_0102)

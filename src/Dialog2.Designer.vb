@@ -40,18 +40,18 @@ Partial Class Dialog2
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(105, 96)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(90, 96)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.RowCount = 1
         Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(195, 34)
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(216, 44)
         Me.TableLayoutPanel1.TabIndex = 2
         '
         'OK_Button
         '
         Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.OK_Button.Name = "OK_Button"
-        Me.OK_Button.Size = New System.Drawing.Size(89, 26)
+        Me.OK_Button.Size = New System.Drawing.Size(100, 36)
         Me.OK_Button.TabIndex = 0
         Me.OK_Button.Text = "OK"
         '
@@ -60,7 +60,7 @@ Partial Class Dialog2
         Me.Cancel_Button.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Cancel_Button.Name = "Cancel_Button"
-        Me.Cancel_Button.Size = New System.Drawing.Size(89, 26)
+        Me.Cancel_Button.Size = New System.Drawing.Size(100, 36)
         Me.Cancel_Button.TabIndex = 1
         Me.Cancel_Button.Text = "キャンセル"
         '
@@ -68,7 +68,7 @@ Partial Class Dialog2
         '
         Me.Label1.Location = New System.Drawing.Point(18, 21)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(180, 20)
+        Me.Label1.AutoSize = True
         Me.Label1.Text = "港内側の地表面の傾斜"
         '
         'Txt_0101
@@ -83,7 +83,7 @@ Partial Class Dialog2
         '
         Me.Label2.Location = New System.Drawing.Point(18, 55)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(180, 20)
+        Me.Label2.AutoSize = True
         Me.Label2.Text = "港外側の地表面の傾斜"
         '
         'Txt_0102
@@ -98,7 +98,7 @@ Partial Class Dialog2
         '
         Me.AcceptButton = Me.OK_Button
         Me.CancelButton = Me.Cancel_Button
-        Me.ClientSize = New System.Drawing.Size(318, 142)
+        Me.ClientSize = New System.Drawing.Size(318, 152)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Txt_0101)
         Me.Controls.Add(Me.Label2)
