@@ -5,7 +5,7 @@ Imports System.Reflection
 'テスト共通: プログラムと同じ順で Form1 を作り、非公開ハンドラーを呼ぶ
 Public Module Helpers
     ' プログラムのフォルダー (CDM_DAT.CST と各EXEがある)
-    Public ReadOnly ProgramDir As String = Path.GetDirectoryName(GetType(Form1).Assembly.Location)
+    Public ReadOnly ProgramDir As String = AppDomain.CurrentDomain.BaseDirectory
 
     ' Sub Main と同じ開始: CDMB_PATH, ChDir, SystemVer, 表示 (Load と Shown が走る)
     Public Function StartForm() As Form1
