@@ -15,6 +15,7 @@ Public Class Dialog6
                 DataGridView1.Rows.Add(d_pnt(k).yd(j), 0, .kuutyuu, .suityuu, .dsw, .n_masatu, .nentyaku, .n_koubai)
             End With
         Next
+        Call kagen_disp()
     End Sub
 
     '下限 = 次の層の上限 (最後の層は ckjb.d)
