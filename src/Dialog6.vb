@@ -9,10 +9,11 @@ Public Class Dialog6
         k = side
     End Sub
 
+    '値は文字列で入れる (Mono は数値のセルに打った文字を数値に変換し、変換できないと元に戻す)
     Private Sub Dialog6_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         For j = 0 To d_pnt(k).Nd - 2
             With cdjk(k).No(j)
-                DataGridView1.Rows.Add(d_pnt(k).yd(j), 0, .kuutyuu, .suityuu, .dsw, .n_masatu, .nentyaku, .n_koubai)
+                DataGridView1.Rows.Add(New String() {d_pnt(k).yd(j), "", .kuutyuu, .suityuu, .dsw, .n_masatu, .nentyaku, .n_koubai})
             End With
         Next
         Call kagen_disp()

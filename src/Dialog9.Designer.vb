@@ -88,7 +88,7 @@ Partial Class Dialog9
         Me.Name = "Dialog9"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "オプション（定数）"
+        Me.Text = "定数の設定"
         Me.TableLayoutPanel1.ResumeLayout(False)
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -7,7 +7,7 @@ Public Class Dialog9
         Dim nm() As String = {"h_masatu", "n_houkai(0)", "n_houkai(1)", "atumitu", "seisi", "mds", "s_maru", "rw", "lw", "n_pit", "marume"}
         Dim v() As Double = {ccst.h_masatu, ccst.n_houkai(0), ccst.n_houkai(1), ccst.atumitu, ccst.seisi, ccst.mds, ccst.s_maru, ccst.rw, ccst.lw, ccst.n_pit, ccst.marume}
         For i = 0 To 10
-            DataGridView1.Rows.Add(nm(i), v(i))
+            DataGridView1.Rows.Add(nm(i), CStr(v(i)))   '文字列で (Dialog6 と同じ)
         Next
     End Sub
 

@@ -32,7 +32,7 @@ Public Class LayerTests
         End Try
     End Sub
 
-    ' 節点 → 行 (下限は次の節点、最後は ckjb.d) → OK で同じ節点と土層、x は背面
+    ' 節点 → 行 (下限は次の節点、最後は ckjb.d) → OK で同じ節点と土層、x は背面。打った文字は Val で 0
     <Fact>
     Public Sub Btn0602ShowsSide1NodesAsRowsAndOkKeepsThem()
         Dim f As Form1 = StartForm()
@@ -47,13 +47,16 @@ Public Class LayerTests
                                             For Each r As DataGridViewRow In d.DataGridView1.Rows
                                                 shown.Add(String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue)))
                                             Next
+                                            d.DataGridView1.CurrentCell = d.DataGridView1.Rows(0).Cells(2)
+                                            d.DataGridView1.BeginEdit(True)
+                                            d.DataGridView1.EditingControl.Text = "abc"
                                             d.OK_Button.PerformClick()
                                         End Sub)
             f.Btn_0602.PerformClick()
             Assert.Equal({"-4,-9,18,0,0,0,0,0", "-9,-20,0,0,0,0,40,0"}, shown)
             Assert.Equal(3, d_pnt(1).Nd)
             Assert.Equal({12.0, 12.0, 12.0, -4.0, -9.0, -20.0}, d_pnt(1).xd.Take(3).Concat(d_pnt(1).yd.Take(3)))
-            Assert.Equal({-4.0, -9.0, 18.0, -9.0, -20.0, 40.0}, {cdjk(1).No(0).jyougen, cdjk(1).No(0).kagen, cdjk(1).No(0).kuutyuu, cdjk(1).No(1).jyougen, cdjk(1).No(1).kagen, cdjk(1).No(1).nentyaku})
+            Assert.Equal({-4.0, -9.0, 0.0, -9.0, -20.0, 40.0}, {cdjk(1).No(0).jyougen, cdjk(1).No(0).kagen, cdjk(1).No(0).kuutyuu, cdjk(1).No(1).jyougen, cdjk(1).No(1).kagen, cdjk(1).No(1).nentyaku})
         Finally
             f.Dispose()
         End Try
