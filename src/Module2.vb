@@ -1218,6 +1218,8 @@ Module Module2
                 ' h(2), the division gives ±infinity and Th becomes ±π/2. If b(2) is also zero,
                 ' the result is NaN and every point below it is NaN.
                 Th = Math.Atan(cbdy.bl(No).d.b(2) / (cbdy.bl(No).d.h(0) - cbdy.bl(No).d.h(2)))
+                ' 空欄 (b(2) = 0, h(0) = h(2)) の 0/0 で NaN の点を描くと落ちるので 0 とする
+                If Double.IsNaN(Th) Then Th = 0
                 ' Points 3 and 4 step from point 2 along (cos Th, -sin Th), by b(1) and then by
                 ' S(0). Each is rounded to 0.001 before later intersections use it, so the helper
                 ' points are built from the rounded values.
