@@ -223,13 +223,13 @@ Partial Class Dialog5
         Me.Grp_wt.Controls.Add(Me.Txt_wt5)
         Me.Grp_wt.Location = New System.Drawing.Point(335, 6)
         Me.Grp_wt.Name = "Grp_wt"
-        Me.Grp_wt.Size = New System.Drawing.Size(263, 98)
+        Me.Grp_wt.Size = New System.Drawing.Size(263, 100)
         Me.Grp_wt.Text = "重量 wt"
         '
         'Lbl_wt0
         '
         Me.Lbl_wt0.AutoSize = True
-        Me.Lbl_wt0.Location = New System.Drawing.Point(10, 18)
+        Me.Lbl_wt0.Location = New System.Drawing.Point(10, 16)
         Me.Lbl_wt0.Name = "Lbl_wt0"
         Me.Lbl_wt0.Text = "コンクリート"
         '
@@ -243,7 +243,7 @@ Partial Class Dialog5
         'Lbl_wt1
         '
         Me.Lbl_wt1.AutoSize = True
-        Me.Lbl_wt1.Location = New System.Drawing.Point(95, 18)
+        Me.Lbl_wt1.Location = New System.Drawing.Point(95, 16)
         Me.Lbl_wt1.Name = "Lbl_wt1"
         Me.Lbl_wt1.Text = "水"
         '
@@ -257,7 +257,7 @@ Partial Class Dialog5
         'Lbl_wt2
         '
         Me.Lbl_wt2.AutoSize = True
-        Me.Lbl_wt2.Location = New System.Drawing.Point(180, 18)
+        Me.Lbl_wt2.Location = New System.Drawing.Point(180, 16)
         Me.Lbl_wt2.Name = "Lbl_wt2"
         Me.Lbl_wt2.Text = "泥"
         '
@@ -277,7 +277,7 @@ Partial Class Dialog5
         '
         'Txt_wt3
         '
-        Me.Txt_wt3.Location = New System.Drawing.Point(10, 71)
+        Me.Txt_wt3.Location = New System.Drawing.Point(10, 73)
         Me.Txt_wt3.Name = "Txt_wt3"
         Me.Txt_wt3.Size = New System.Drawing.Size(70, 19)
         Me.Txt_wt3.TabIndex = 8
@@ -291,7 +291,7 @@ Partial Class Dialog5
         '
         'Txt_wt4
         '
-        Me.Txt_wt4.Location = New System.Drawing.Point(95, 71)
+        Me.Txt_wt4.Location = New System.Drawing.Point(95, 73)
         Me.Txt_wt4.Name = "Txt_wt4"
         Me.Txt_wt4.Size = New System.Drawing.Size(70, 19)
         Me.Txt_wt4.TabIndex = 9
@@ -305,7 +305,7 @@ Partial Class Dialog5
         '
         'Txt_wt5
         '
-        Me.Txt_wt5.Location = New System.Drawing.Point(180, 71)
+        Me.Txt_wt5.Location = New System.Drawing.Point(180, 73)
         Me.Txt_wt5.Name = "Txt_wt5"
         Me.Txt_wt5.Size = New System.Drawing.Size(70, 19)
         Me.Txt_wt5.TabIndex = 10
