@@ -19,7 +19,7 @@ Public Class CaissonTests
         Dim f As Form1 = StartForm()
         Try
             f.Tsb_02.PerformClick()
-            cbdy.bl(0).a.Tp = 1
+            cbdy.bl(0).a.Tp = 1     ' ｽﾛｯﾄ 0 は使用中、追加は 1 へ
             WhenDialogShows(Of Dialog5)(Sub(d)
                                             d.Txt_Ab0.Text = "12"
                                             d.Cancel_Button.PerformClick()
