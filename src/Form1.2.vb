@@ -769,7 +769,70 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub Btn_0302_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_0302.Click
+        If ed_mode <> 0 Then
+            ed_mode = 0
+            Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+            Call myPainting(g)
+            g.Dispose()
+        End If
+        ToolStripStatusLabel1.Text = "移動する改良体を選択してください。"
+        kt_mode = 1
+    End Sub
+
+    ''' <summary>
+    ''' 改良体 (Tp 6/7) の移動。kt_mode 1 の時、選択 (ed_mode 1)、基準点 (ed_mode 3, oldx/oldy)、
+    ''' 移動先の順にクリックする。右クリックで取り消し。
+    ''' </summary>
     Private Sub kairyou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+        Dim gx, gy, xx, yy As Double
+        ' 空のプロンプトは他の操作でコマンドが終わったことを示す
+        If kt_mode <> 1 Or ToolStripStatusLabel1.Text = "" Then Exit Sub
+
+        gx = x / D_scl + x_min
+        gy = y_max - y / D_scl
+        xx = gx
+        yy = gy
+        If sw = 2 Then
+            '   取り消し
+            ed_mode = 0
+            kt_mode = 0
+            ToolStripStatusLabel1.Text = ""
+        ElseIf ed_mode = 0 Then
+            '   改良体の選択
+            body_no = sel_pnt(gx, gy, 10 / D_scl)
+            If body_no < 0 Then Exit Sub
+            If cbdy.bl(body_no).a.Tp <> 6 And cbdy.bl(body_no).a.Tp <> 7 Then Exit Sub
+            ed_mode = 1
+            ToolStripStatusLabel1.Text = "基準点を指示してください。"
+        ElseIf ed_mode = 1 Then
+            '   基準点 (近くの角に合わせる)
+            Call sel_kpt(gx, gy, 10 / D_scl, xx, yy, body_no)
+            oldx = xx
+            oldy = yy
+            ed_mode = 3
+            ToolStripStatusLabel1.Text = "移動先を指示してください。"
+        ElseIf ed_mode = 3 Then
+            '   移動先 (近くの角に合わせる)
+            Call sel_kpt(gx, gy, 10 / D_scl, xx, yy, -1)
+            With cbdy.bl(body_no).b
+                .Gx = .Gx + xx - oldx
+                .Gy = .Gy + yy - oldy
+                .bx = .bx + xx - oldx
+                .by = .by + yy - oldy
+                .Cx = .Cx + xx - oldx
+                .Cy = .Cy + yy - oldy
+            End With
+            Call blk_point(body_no)
+            Call Dialog8.kjb_set()
+            ed_mode = 0
+            ToolStripStatusLabel1.Text = "移動する改良体を選択してください。"
+            Call zentai_Click()
+            Exit Sub
+        End If
+        Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+        Call myPainting(g)
+        g.Dispose()
     End Sub
 
     ''' <summary>
