@@ -158,25 +158,25 @@ Module Module5
         cinf.wtl(2) = minf.wtl(2)
         cinf.wtl(3) = minf.wtl(3)
 
-        ' Each swg switch is stored minus one, so a switch of 1 gives ks 0, the value the .SIN
-        ' loops treat as a present case. A switch of 0 gives -1, and that case is skipped. ks
-        ' columns 0 and 1 take the L pair, and columns 2 and 3 take the B pair.
-        cinf.ks(0, 0) = minf.swg(0, 0, 0) - 1
-        cinf.ks(0, 1) = minf.swg(0, 0, 1) - 1
-        cinf.ks(0, 2) = minf.swg(0, 1, 0) - 1
-        cinf.ks(0, 3) = minf.swg(0, 1, 1) - 1
-        cinf.ks(1, 0) = minf.swg(1, 0, 0) - 1
-        cinf.ks(1, 1) = minf.swg(1, 0, 1) - 1
-        cinf.ks(1, 2) = minf.swg(1, 1, 0) - 1
-        cinf.ks(1, 3) = minf.swg(1, 1, 1) - 1
-        cinf.ks(2, 0) = minf.swg(2, 0, 0) - 1
-        cinf.ks(2, 1) = minf.swg(2, 0, 1) - 1
-        cinf.ks(2, 2) = minf.swg(2, 1, 0) - 1
-        cinf.ks(2, 3) = minf.swg(2, 1, 1) - 1
-        cinf.ks(3, 0) = minf.swg(3, 0, 0) - 1
-        cinf.ks(3, 1) = minf.swg(3, 0, 1) - 1
-        cinf.ks(3, 2) = minf.swg(3, 1, 0) - 1
-        cinf.ks(3, 3) = minf.swg(3, 1, 1) - 1
+        ' Each ks is one minus its swg switch, so a switch of 1 gives ks 0, the value the .SIN
+        ' loops treat as a present case. A switch of 0 gives 1 (the form's unchecked box), and that
+        ' case is skipped. ks columns 0 and 1 take the L pair, and columns 2 and 3 take the B pair.
+        cinf.ks(0, 0) = 1 - minf.swg(0, 0, 0)
+        cinf.ks(0, 1) = 1 - minf.swg(0, 0, 1)
+        cinf.ks(0, 2) = 1 - minf.swg(0, 1, 0)
+        cinf.ks(0, 3) = 1 - minf.swg(0, 1, 1)
+        cinf.ks(1, 0) = 1 - minf.swg(1, 0, 0)
+        cinf.ks(1, 1) = 1 - minf.swg(1, 0, 1)
+        cinf.ks(1, 2) = 1 - minf.swg(1, 1, 0)
+        cinf.ks(1, 3) = 1 - minf.swg(1, 1, 1)
+        cinf.ks(2, 0) = 1 - minf.swg(2, 0, 0)
+        cinf.ks(2, 1) = 1 - minf.swg(2, 0, 1)
+        cinf.ks(2, 2) = 1 - minf.swg(2, 1, 0)
+        cinf.ks(2, 3) = 1 - minf.swg(2, 1, 1)
+        cinf.ks(3, 0) = 1 - minf.swg(3, 0, 0)
+        cinf.ks(3, 1) = 1 - minf.swg(3, 0, 1)
+        cinf.ks(3, 2) = 1 - minf.swg(3, 1, 0)
+        cinf.ks(3, 3) = 1 - minf.swg(3, 1, 1)
 
         ' kt(i) is 0 when any L or B switch of row i is 1, otherwise 1. The shear switches in
         ' swg(i,2,*) take no part.
