@@ -851,6 +851,112 @@ Partial Public Class Form1
     End Sub
 
     Private Sub hontai_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+        '   ｺﾏﾝﾄﾞは Btn_0203～0207 が表示したﾌﾟﾛﾝﾌﾟﾄ。ed_mode は手順:
+        '   0 ﾌﾞﾛｯｸ選択待ち、1 ﾌﾞﾛｯｸ選択済 (次は基点かNo位置)、3/4 基点指示済 (次は移動先/複写先)
+        Dim cmd As String = ToolStripStatusLabel1.Text
+        Dim wx, wy, xx, yy, dx, dy As Double
+        Dim no As Integer
+        If cmd = "" Then Exit Sub
+        '   画面座標→実座標 (ﾋﾟｯｸは10ﾋﾟｸｾﾙ以内)
+        wx = x / D_scl + x_min
+        wy = y_max - y / D_scl
+        xx = wx : yy = wy
+
+        If sw = 2 Then
+            '   右ｸﾘｯｸ: 選択の取消し
+            ed_mode = 0
+        ElseIf ed_mode = 0 Then
+            '   ﾌﾞﾛｯｸの選択 (No位置で選ぶ。改良体 Tp 6, 7 は除く)
+            no = sel_pnt(wx, wy, 10 / D_scl)
+            If no < 0 Then Exit Sub
+            If cbdy.bl(no).a.Tp = 6 Or cbdy.bl(no).a.Tp = 7 Then Exit Sub
+            body_no = no
+            If cmd.StartsWith("編集") Then
+                Dim DR As System.Windows.Forms.DialogResult
+                If cbdy.bl(no).a.Tp = 0 Or cbdy.bl(no).a.Tp = 1 Or cbdy.bl(no).a.Tp = 4 Then
+                    Dim box As New Dialog3(1)
+                    DR = box.ShowDialog()
+                    box.Dispose()
+                Else
+                    Dim box As New Dialog5(1)
+                    DR = box.ShowDialog()
+                    box.Dispose()
+                End If
+                If DR <> Windows.Forms.DialogResult.Cancel Then Call zentai_Click()
+                Exit Sub
+            End If
+            ed_mode = 1
+            If cmd.StartsWith("削除") Then
+                Dim g1 As Graphics = Graphics.FromImage(Pic_01.Image)
+                Call myPainting(g1)
+                g1.Dispose()
+                ed_mode = 0
+                If MessageBox.Show("選択したブロックを削除しますか？", "削除確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                    cbdy.bl(no) = Dialog3.blk_empty()
+                    Call zentai_Click()
+                    Exit Sub
+                End If
+            End If
+        ElseIf cmd.StartsWith("No位置") Then
+            '   No位置 (記号の表示点) の移動
+            Select Case cbdy.bl(body_no).a.Tp
+                Case 2, 3 : cbdy.bl(body_no).a.bx = wx : cbdy.bl(body_no).a.by = wy
+                Case 4 : cbdy.bl(body_no).c.bx = wx : cbdy.bl(body_no).c.by = wy
+                Case 5 : cbdy.bl(body_no).d.bx = wx : cbdy.bl(body_no).d.by = wy
+                Case 8 : cbdy.bl(body_no).e.bx = wx : cbdy.bl(body_no).e.by = wy
+                Case Else : cbdy.bl(body_no).b.bx = wx : cbdy.bl(body_no).b.by = wy
+            End Select
+            ed_mode = 0
+            Call zentai_Click()
+            Exit Sub
+        ElseIf ed_mode = 1 Then
+            '   基点 (選択ﾌﾞﾛｯｸの頂点、なければｸﾘｯｸ位置)
+            Call sel_kpt(wx, wy, 10 / D_scl, xx, yy, body_no)
+            oldx = xx : oldy = yy
+            ed_mode = IIf(cmd.StartsWith("移動"), 3, 4)
+        Else
+            '   移動先 (いずれかのﾌﾞﾛｯｸの頂点、なければｸﾘｯｸ位置)
+            Call sel_kpt(wx, wy, 10 / D_scl, xx, yy, -1)
+            dx = xx - oldx : dy = yy - oldy
+            no = body_no
+            If ed_mode = 4 Then
+                '   複写先は最初の空きﾌﾞﾛｯｸ
+                For no = 0 To 19
+                    If cbdy.bl(no).a.Tp = -1 Then Exit For
+                Next
+                ed_mode = 0
+                If no = 20 Then
+                    MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(20) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Dim g2 As Graphics = Graphics.FromImage(Pic_01.Image)
+                    Call myPainting(g2)
+                    g2.Dispose()
+                    Exit Sub
+                End If
+                cbdy.bl(no) = Dialog3.blk_copy(cbdy.bl(body_no))
+                Blk_Name(no) = no
+            End If
+            With cbdy.bl(no)
+                Select Case .a.Tp
+                    Case 2, 3
+                        .a.Gx += dx : .a.Gy += dy : .a.bx += dx : .a.by += dy : .a.Cx += dx : .a.Cy += dy
+                    Case 4
+                        .c.Gx += dx : .c.Gy += dy : .c.bx += dx : .c.by += dy : .c.Cx += dx : .c.Cy += dy
+                    Case 5
+                        .d.Gx += dx : .d.Gy += dy : .d.bx += dx : .d.by += dy : .d.Cx += dx : .d.Cy += dy
+                    Case 8
+                        .e.Gx += dx : .e.Gy += dy : .e.bx += dx : .e.by += dy : .e.Cx += dx : .e.Cy += dy
+                    Case Else
+                        .b.Gx += dx : .b.Gy += dy : .b.bx += dx : .b.by += dy : .b.Cx += dx : .b.Cy += dy
+                End Select
+            End With
+            Call blk_point(no)
+            ed_mode = 0
+            Call zentai_Click()
+            Exit Sub
+        End If
+        Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+        Call myPainting(g)
+        g.Dispose()
     End Sub
 
 End Class
