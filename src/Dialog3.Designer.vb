@@ -107,22 +107,22 @@ Partial Class Dialog3
         '
         'Opt_0301
         '
-        Me.Opt_0301.AutoSize = True
-        Me.Opt_0301.Location = New System.Drawing.Point(16, 22)
+        Me.Opt_0301.Location = New System.Drawing.Point(16, 20)
+        Me.Opt_0301.Size = New System.Drawing.Size(90, 24)
         Me.Opt_0301.Text = "多角形"
         Me.Opt_0301.Name = "Opt_0301"
         '
         'Opt_0302
         '
-        Me.Opt_0302.AutoSize = True
-        Me.Opt_0302.Location = New System.Drawing.Point(120, 22)
+        Me.Opt_0302.Location = New System.Drawing.Point(120, 20)
+        Me.Opt_0302.Size = New System.Drawing.Size(80, 24)
         Me.Opt_0302.Text = "矩形"
         Me.Opt_0302.Name = "Opt_0302"
         '
         'Opt_0303
         '
-        Me.Opt_0303.AutoSize = True
-        Me.Opt_0303.Location = New System.Drawing.Point(210, 22)
+        Me.Opt_0303.Location = New System.Drawing.Point(210, 20)
+        Me.Opt_0303.Size = New System.Drawing.Size(220, 24)
         Me.Opt_0303.Text = "背面土 (平行四辺形)"
         Me.Opt_0303.Name = "Opt_0303"
         '
@@ -136,7 +136,7 @@ Partial Class Dialog3
         'Txt_0301
         '
         Me.Txt_0301.Location = New System.Drawing.Point(110, 75)
-        Me.Txt_0301.Size = New System.Drawing.Size(150, 22)
+        Me.Txt_0301.Size = New System.Drawing.Size(100, 22)
         Me.Txt_0301.Name = "Txt_0301"
         '
         'Label2
@@ -207,7 +207,7 @@ Partial Class Dialog3
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(210, 75)
+        Me.Label7.Location = New System.Drawing.Point(220, 75)
         Me.Label7.Text = "多角形の頂点 (基準点からの座標)"
         Me.Label7.Name = "Label7"
         '
@@ -215,8 +215,8 @@ Partial Class Dialog3
         '
         Me.Grd_0301.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_X, Me.Col_Y})
         Me.Grd_0301.RowHeadersWidth = 30
-        Me.Grd_0301.Location = New System.Drawing.Point(210, 95)
-        Me.Grd_0301.Size = New System.Drawing.Size(248, 145)
+        Me.Grd_0301.Location = New System.Drawing.Point(220, 95)
+        Me.Grd_0301.Size = New System.Drawing.Size(238, 145)
         Me.Grd_0301.Name = "Grd_0301"
         '
         'Col_X

@@ -27,7 +27,7 @@ Partial Class Dialog4
         Me.Cancel_Button = New System.Windows.Forms.Button()
         Me.Grd_0401 = New System.Windows.Forms.DataGridView()
         Me.Col_Nm = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Col_Ch = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Col_Ch = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TableLayoutPanel1.SuspendLayout()
         CType(Me.Grd_0401, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -83,6 +83,7 @@ Partial Class Dialog4
         'Col_Ch
         '
         Me.Col_Ch.HeaderText = "記号"
+        Me.Col_Ch.MaxInputLength = 1
         Me.Col_Ch.Width = 80
         Me.Col_Ch.Name = "Col_Ch"
         '
@@ -112,5 +113,5 @@ Partial Class Dialog4
     Friend WithEvents Cancel_Button As System.Windows.Forms.Button
     Friend WithEvents Grd_0401 As System.Windows.Forms.DataGridView
     Friend WithEvents Col_Nm As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Col_Ch As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Col_Ch As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class

@@ -6,9 +6,6 @@ Public Class Dialog4
     Private Sub Dialog4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i, r As Integer
         Dim nm As String
-        For i = 0 To 25
-            Col_Ch.Items.Add(Chr(65 + i))
-        Next
         '   使用中のﾌﾞﾛｯｸのみ
         For i = 0 To 19
             If cbdy.bl(i).a.Tp >= 0 Then
@@ -26,9 +23,11 @@ Public Class Dialog4
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        '   記号を変えたﾌﾞﾛｯｸのみ書き込む
+        Dim s As String
+        '   記号 (A～Z) を変えたﾌﾞﾛｯｸのみ書き込む
         For Each r As DataGridViewRow In Grd_0401.Rows
-            If r.Cells(1).Value <> Chr(65 + Blk_Name(r.Tag) Mod 26) Then Blk_Name(r.Tag) = Asc(r.Cells(1).Value) - 65
+            s = UCase(Trim(CStr(r.Cells(1).Value)))
+            If s Like "[A-Z]" And s <> Chr(65 + Blk_Name(r.Tag) Mod 26) Then Blk_Name(r.Tag) = Asc(s) - 65
         Next
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
