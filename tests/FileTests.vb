@@ -6,6 +6,8 @@ Public Class FileTests
 
     Public Sub New()
         Directory.CreateDirectory(dir)
+        ' ダイアログの既定フォルダー (CDMB_PATH\DATA)
+        Directory.CreateDirectory(Path.Combine(ProgramDir, "DATA"))
         Try
             DeleteSetting("Cdmb_win3", "Recent Files")
         Catch
