@@ -805,7 +805,73 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub Btn_0701_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_0701.Click, Btn_0702.Click, Btn_0703.Click, Btn_0704.Click
+        If ed_mode <> 0 Then
+            ed_mode = 0
+            Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+            Call myPainting(g)
+            g.Dispose()
+        End If
+
+        '   sn_mode 1:追加(水色) 2:削除(水色) 3:追加(黄緑) 4:削除(黄緑)
+        If sender Is Btn_0701 Then
+            sn_mode = 1
+            ToolStripStatusLabel1.Text = "追加するタテ線位置(水色)を指示してください。"
+        End If
+
+        If sender Is Btn_0702 Then
+            sn_mode = 2
+            ToolStripStatusLabel1.Text = "削除するタテ線位置(水色)を選択してください。"
+        End If
+
+        If sender Is Btn_0703 Then
+            sn_mode = 3
+            ToolStripStatusLabel1.Text = "追加するタテ線位置(黄緑)を指示してください。"
+        End If
+
+        If sender Is Btn_0704 Then
+            sn_mode = 4
+            ToolStripStatusLabel1.Text = "削除するタテ線位置(黄緑)を選択してください。"
+        End If
+    End Sub
+
     Private Sub sunpou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+        Dim k, no, i As Integer
+        Dim wx, wy As Double
+
+        If sw = 2 Then
+            '   右クリックでコマンド終了
+            sn_mode = 0
+            ToolStripStatusLabel1.Text = ""
+        ElseIf sn_mode > 0 And ToolStripStatusLabel1.Text <> "" Then
+            k = (sn_mode - 1) \ 2
+            wx = x / D_scl + x_min
+            wy = y_max - y / D_scl
+            If sn_mode Mod 2 = 1 Then
+                '   追加 (近くにﾌﾞﾛｯｸの角があればその点)
+                If csp.Np(k) >= 50 Then
+                    MessageBox.Show("タテ線位置の数が最大値(" & Str(50) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+                Call sel_kpt(wx, wy, 5 / D_scl, wx, wy, -1)
+                csp.xx(k, csp.Np(k)) = wx
+                csp.yy(k, csp.Np(k)) = wy
+                csp.Np(k) = csp.Np(k) + 1
+            Else
+                '   削除 (後の点を詰める)
+                no = sel_spt(wx, wy, 5 / D_scl, k)
+                If no < 0 Then Exit Sub
+                For i = no To csp.Np(k) - 2
+                    csp.xx(k, i) = csp.xx(k, i + 1)
+                    csp.yy(k, i) = csp.yy(k, i + 1)
+                Next i
+                csp.Np(k) = csp.Np(k) - 1
+            End If
+        End If
+
+        Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+        Call myPainting(g)
+        g.Dispose()
     End Sub
 
     Private Sub Pic_01_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_01.MouseDown
