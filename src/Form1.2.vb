@@ -88,8 +88,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub eve_0101(ByVal sender As Object, ByVal e As System.EventArgs) Handles Opt_0103.CheckedChanged, Opt_0104.CheckedChanged, Opt_0105.CheckedChanged
-        ' Only Opt_0105 enables Txt_0101. Every other sender enables Txt_0103 instead.
-        If sender Is Opt_0105 Then
+        ' Only Opt_0105 enables Txt_0101; otherwise Txt_0103 is enabled. The checked state is read
+        ' rather than the sender, since Mono raises the unchecked button's event last.
+        If Opt_0105.Checked Then
             Txt_0101.Enabled = True
             Txt_0103.Enabled = False
 

@@ -39,6 +39,8 @@ Partial Class Form1
         Me.Opt_0105 = New System.Windows.Forms.RadioButton()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Txt_0101 = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Txt_0103 = New System.Windows.Forms.TextBox()
         Me.Pic_0101 = New System.Windows.Forms.PictureBox()
         Me.Pic_0102 = New System.Windows.Forms.PictureBox()
         Me.Pic_0103 = New System.Windows.Forms.PictureBox()
@@ -46,10 +48,8 @@ Partial Class Form1
         Me.Opt_0106 = New System.Windows.Forms.RadioButton()
         Me.Opt_0107 = New System.Windows.Forms.RadioButton()
         Me.Gpb_0102 = New System.Windows.Forms.GroupBox()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.Txt_0102 = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.Txt_0103 = New System.Windows.Forms.TextBox()
+        Me.Txt_0102 = New System.Windows.Forms.TextBox()
         Me.Gpb_0101 = New System.Windows.Forms.GroupBox()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -757,8 +757,10 @@ Partial Class Form1
         Me.Gpb_gm0003.Controls.Add(Me.Opt_0105)
         Me.Gpb_gm0003.Controls.Add(Me.Label2)
         Me.Gpb_gm0003.Controls.Add(Me.Txt_0101)
+        Me.Gpb_gm0003.Controls.Add(Me.Label3)
+        Me.Gpb_gm0003.Controls.Add(Me.Txt_0103)
         Me.Gpb_gm0003.Location = New System.Drawing.Point(10, 115)
-        Me.Gpb_gm0003.Size = New System.Drawing.Size(230, 120)
+        Me.Gpb_gm0003.Size = New System.Drawing.Size(230, 145)
         Me.Gpb_gm0003.Name = "Gpb_gm0003"
         Me.Gpb_gm0003.TabIndex = 3
         Me.Gpb_gm0003.Text = "改良形式"
@@ -802,11 +804,26 @@ Partial Class Form1
         Me.Txt_0101.Name = "Txt_0101"
         Me.Txt_0101.TabIndex = 4
         '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(30, 120)
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 5
+        Me.Label3.Text = "断面有効率"
+        '
+        'Txt_0103
+        '
+        Me.Txt_0103.Location = New System.Drawing.Point(140, 117)
+        Me.Txt_0103.Size = New System.Drawing.Size(70, 19)
+        Me.Txt_0103.Name = "Txt_0103"
+        Me.Txt_0103.TabIndex = 6
+        '
         'Pic_0101
         '
         Me.Pic_0101.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Pic_0101.Location = New System.Drawing.Point(10, 245)
-        Me.Pic_0101.Size = New System.Drawing.Size(230, 170)
+        Me.Pic_0101.Location = New System.Drawing.Point(10, 270)
+        Me.Pic_0101.Size = New System.Drawing.Size(230, 150)
         Me.Pic_0101.TabStop = False
         Me.Pic_0101.Name = "Pic_0101"
         Me.Pic_0101.TabIndex = 4
@@ -815,8 +832,8 @@ Partial Class Form1
         'Pic_0102
         '
         Me.Pic_0102.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Pic_0102.Location = New System.Drawing.Point(10, 245)
-        Me.Pic_0102.Size = New System.Drawing.Size(230, 170)
+        Me.Pic_0102.Location = New System.Drawing.Point(10, 270)
+        Me.Pic_0102.Size = New System.Drawing.Size(230, 150)
         Me.Pic_0102.TabStop = False
         Me.Pic_0102.Name = "Pic_0102"
         Me.Pic_0102.TabIndex = 5
@@ -825,8 +842,8 @@ Partial Class Form1
         'Pic_0103
         '
         Me.Pic_0103.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Pic_0103.Location = New System.Drawing.Point(10, 245)
-        Me.Pic_0103.Size = New System.Drawing.Size(230, 170)
+        Me.Pic_0103.Location = New System.Drawing.Point(10, 270)
+        Me.Pic_0103.Size = New System.Drawing.Size(230, 150)
         Me.Pic_0103.TabStop = False
         Me.Pic_0103.Name = "Pic_0103"
         Me.Pic_0103.TabIndex = 6
@@ -836,7 +853,7 @@ Partial Class Form1
         '
         Me.Gpb_gm0026.Controls.Add(Me.Opt_0106)
         Me.Gpb_gm0026.Controls.Add(Me.Opt_0107)
-        Me.Gpb_gm0026.Location = New System.Drawing.Point(10, 425)
+        Me.Gpb_gm0026.Location = New System.Drawing.Point(10, 430)
         Me.Gpb_gm0026.Size = New System.Drawing.Size(230, 70)
         Me.Gpb_gm0026.Name = "Gpb_gm0026"
         Me.Gpb_gm0026.TabIndex = 7
@@ -860,23 +877,21 @@ Partial Class Form1
         '
         'Gpb_0102
         '
-        Me.Gpb_0102.Controls.Add(Me.Label3)
-        Me.Gpb_0102.Controls.Add(Me.Txt_0102)
         Me.Gpb_0102.Controls.Add(Me.Label4)
-        Me.Gpb_0102.Controls.Add(Me.Txt_0103)
+        Me.Gpb_0102.Controls.Add(Me.Txt_0102)
         Me.Gpb_0102.Location = New System.Drawing.Point(250, 40)
-        Me.Gpb_0102.Size = New System.Drawing.Size(330, 75)
+        Me.Gpb_0102.Size = New System.Drawing.Size(330, 50)
         Me.Gpb_0102.Name = "Gpb_0102"
         Me.Gpb_0102.TabIndex = 8
         Me.Gpb_0102.Text = "改良体"
         '
-        'Label3
+        'Label4
         '
-        Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(10, 22)
-        Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 0
-        Me.Label3.Text = "設計基準強度 (kN/m²)"
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(10, 22)
+        Me.Label4.Name = "Label4"
+        Me.Label4.TabIndex = 0
+        Me.Label4.Text = "設計基準強度 (kN/m²)"
         '
         'Txt_0102
         '
@@ -884,21 +899,6 @@ Partial Class Form1
         Me.Txt_0102.Size = New System.Drawing.Size(70, 19)
         Me.Txt_0102.Name = "Txt_0102"
         Me.Txt_0102.TabIndex = 1
-        '
-        'Label4
-        '
-        Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(10, 47)
-        Me.Label4.Name = "Label4"
-        Me.Label4.TabIndex = 2
-        Me.Label4.Text = "断面有効率"
-        '
-        'Txt_0103
-        '
-        Me.Txt_0103.Location = New System.Drawing.Point(240, 44)
-        Me.Txt_0103.Size = New System.Drawing.Size(70, 19)
-        Me.Txt_0103.Name = "Txt_0103"
-        Me.Txt_0103.TabIndex = 3
         '
         'Gpb_0101
         '
@@ -909,7 +909,7 @@ Partial Class Form1
         Me.Gpb_0101.Controls.Add(Me.Label9)
         Me.Gpb_0101.Controls.Add(Me.Gpb_gm0027)
         Me.Gpb_0101.Controls.Add(Me.Gpb_gm0028)
-        Me.Gpb_0101.Location = New System.Drawing.Point(250, 120)
+        Me.Gpb_0101.Location = New System.Drawing.Point(250, 100)
         Me.Gpb_0101.Size = New System.Drawing.Size(330, 190)
         Me.Gpb_0101.Name = "Gpb_0101"
         Me.Gpb_0101.TabIndex = 9
@@ -1146,28 +1146,28 @@ Partial Class Form1
         '
         'Chk_0103
         '
-        Me.Chk_0103.Location = New System.Drawing.Point(790, 79)
+        Me.Chk_0103.Location = New System.Drawing.Point(787, 79)
         Me.Chk_0103.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0103.Name = "Chk_0103"
         Me.Chk_0103.TabIndex = 22
         '
         'Chk_0104
         '
-        Me.Chk_0104.Location = New System.Drawing.Point(836, 79)
+        Me.Chk_0104.Location = New System.Drawing.Point(814, 79)
         Me.Chk_0104.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0104.Name = "Chk_0104"
         Me.Chk_0104.TabIndex = 23
         '
         'Chk_0105
         '
-        Me.Chk_0105.Location = New System.Drawing.Point(882, 79)
+        Me.Chk_0105.Location = New System.Drawing.Point(844, 79)
         Me.Chk_0105.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0105.Name = "Chk_0105"
         Me.Chk_0105.TabIndex = 24
         '
         'Chk_0106
         '
-        Me.Chk_0106.Location = New System.Drawing.Point(928, 79)
+        Me.Chk_0106.Location = New System.Drawing.Point(872, 79)
         Me.Chk_0106.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0106.Name = "Chk_0106"
         Me.Chk_0106.TabIndex = 25
@@ -1188,28 +1188,28 @@ Partial Class Form1
         '
         'Chk_0107
         '
-        Me.Chk_0107.Location = New System.Drawing.Point(790, 107)
+        Me.Chk_0107.Location = New System.Drawing.Point(787, 107)
         Me.Chk_0107.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0107.Name = "Chk_0107"
         Me.Chk_0107.TabIndex = 28
         '
         'Chk_0108
         '
-        Me.Chk_0108.Location = New System.Drawing.Point(836, 107)
+        Me.Chk_0108.Location = New System.Drawing.Point(814, 107)
         Me.Chk_0108.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0108.Name = "Chk_0108"
         Me.Chk_0108.TabIndex = 29
         '
         'Chk_0109
         '
-        Me.Chk_0109.Location = New System.Drawing.Point(882, 107)
+        Me.Chk_0109.Location = New System.Drawing.Point(844, 107)
         Me.Chk_0109.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0109.Name = "Chk_0109"
         Me.Chk_0109.TabIndex = 30
         '
         'Chk_0110
         '
-        Me.Chk_0110.Location = New System.Drawing.Point(928, 107)
+        Me.Chk_0110.Location = New System.Drawing.Point(872, 107)
         Me.Chk_0110.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0110.Name = "Chk_0110"
         Me.Chk_0110.TabIndex = 31
@@ -1230,28 +1230,28 @@ Partial Class Form1
         '
         'Chk_0111
         '
-        Me.Chk_0111.Location = New System.Drawing.Point(790, 135)
+        Me.Chk_0111.Location = New System.Drawing.Point(787, 135)
         Me.Chk_0111.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0111.Name = "Chk_0111"
         Me.Chk_0111.TabIndex = 34
         '
         'Chk_0112
         '
-        Me.Chk_0112.Location = New System.Drawing.Point(836, 135)
+        Me.Chk_0112.Location = New System.Drawing.Point(814, 135)
         Me.Chk_0112.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0112.Name = "Chk_0112"
         Me.Chk_0112.TabIndex = 35
         '
         'Chk_0113
         '
-        Me.Chk_0113.Location = New System.Drawing.Point(882, 135)
+        Me.Chk_0113.Location = New System.Drawing.Point(844, 135)
         Me.Chk_0113.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0113.Name = "Chk_0113"
         Me.Chk_0113.TabIndex = 36
         '
         'Chk_0114
         '
-        Me.Chk_0114.Location = New System.Drawing.Point(928, 135)
+        Me.Chk_0114.Location = New System.Drawing.Point(872, 135)
         Me.Chk_0114.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0114.Name = "Chk_0114"
         Me.Chk_0114.TabIndex = 37
@@ -1272,28 +1272,28 @@ Partial Class Form1
         '
         'Chk_0115
         '
-        Me.Chk_0115.Location = New System.Drawing.Point(790, 163)
+        Me.Chk_0115.Location = New System.Drawing.Point(787, 163)
         Me.Chk_0115.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0115.Name = "Chk_0115"
         Me.Chk_0115.TabIndex = 40
         '
         'Chk_0116
         '
-        Me.Chk_0116.Location = New System.Drawing.Point(836, 163)
+        Me.Chk_0116.Location = New System.Drawing.Point(814, 163)
         Me.Chk_0116.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0116.Name = "Chk_0116"
         Me.Chk_0116.TabIndex = 41
         '
         'Chk_0117
         '
-        Me.Chk_0117.Location = New System.Drawing.Point(882, 163)
+        Me.Chk_0117.Location = New System.Drawing.Point(844, 163)
         Me.Chk_0117.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0117.Name = "Chk_0117"
         Me.Chk_0117.TabIndex = 42
         '
         'Chk_0118
         '
-        Me.Chk_0118.Location = New System.Drawing.Point(928, 163)
+        Me.Chk_0118.Location = New System.Drawing.Point(872, 163)
         Me.Chk_0118.Size = New System.Drawing.Size(18, 18)
         Me.Chk_0118.Name = "Chk_0118"
         Me.Chk_0118.TabIndex = 43

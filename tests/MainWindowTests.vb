@@ -203,4 +203,36 @@ Public Class MainWindowTests
             Directory.Delete(d, True)
         End Try
     End Sub
+    <Fact>
+    Public Sub OptionsEnableTheirBoxes()
+        Dim f As Form1 = StartForm()
+        Try
+            ' 杭式だけが改良率を使う (Mono でも最後に選んだボタンの状態になる)
+            f.Opt_0105.Checked = True
+            Assert.True(f.Txt_0101.Enabled)
+            Assert.False(f.Txt_0103.Enabled)
+            Assert.True(f.Pic_0102.Visible)
+            f.Opt_0103.Checked = True
+            Assert.False(f.Txt_0101.Enabled)
+            Assert.True(f.Txt_0103.Enabled)
+            Assert.False(f.Pic_0102.Visible)
+            ' 相対水位は施工法 1 だけ
+            f.Opt_0202.Checked = True
+            Assert.False(f.Txt_0205.Enabled)
+            f.Opt_0201.Checked = True
+            Assert.True(f.Txt_0205.Enabled)
+            ' 検討しないときは仮設鋼矢板の入力は使えない
+            f.Chk_0201.Checked = False
+            Assert.False(f.Gpb_0201.Enabled)
+            Assert.False(f.Txt_0201.Enabled)
+            ' 波圧を計算で求めるときは入力不可
+            f.Opt_0301.Checked = True
+            f.Opt_0303.Checked = True
+            Assert.False(f.Txt_0331.Enabled)
+            f.Opt_0304.Checked = True
+            Assert.True(f.Txt_0331.Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
