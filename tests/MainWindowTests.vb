@@ -27,6 +27,23 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub NetworkKeyAsksTheLicenceServerWhichRefuses()
+        Dim key As String = Path.Combine(ProgramDir, "AECPRO.KEY")
+        File.WriteAllLines(key, {"ABCDEFGHIJKL", "2"})
+        Dim f As Form1 = Nothing
+        Try
+            f = StartForm()
+            Assert.Equal(2, NetMode)
+            Assert.Equal(-1, SP_MODE)
+            Assert.False(f.安定計算ToolStripMenuItem.Enabled)
+            Assert.False(f.ToolStripButton4.Enabled)
+        Finally
+            If f IsNot Nothing Then f.Dispose()
+            File.Delete(key)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ToolbarAndMenuSwitchViews()
         Dim f As Form1 = StartForm()
         Try
