@@ -2,16 +2,23 @@ Imports System.Linq
 
 'ファイル: 新規作成, 名前を付けて保存, 上書き保存, 開く, 最近使ったファイル, 終了, 全表示とホイール
 Public Class FileTests
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "cdmb_file_" & Guid.NewGuid().ToString("N"))
+    ' ダイアログの既定フォルダー (CDMB_PATH\DATA) に保存する。Mono のダイアログは最後のフォルダーを覚えるので、
+    ' 消えるフォルダーは使わない。
+    Private ReadOnly dir As String = Path.Combine(ProgramDir, "DATA")
 
     Public Sub New()
         Directory.CreateDirectory(dir)
-        ' ダイアログの既定フォルダー (CDMB_PATH\DATA)
-        Directory.CreateDirectory(Path.Combine(ProgramDir, "DATA"))
+        RemoveSaved()
         Try
             DeleteSetting("Cdmb_win3", "Recent Files")
         Catch
         End Try
+    End Sub
+
+    Private Sub RemoveSaved()
+        For Each p As String In Directory.GetFiles(dir)
+            File.Delete(p)
+        Next
     End Sub
 
     ' 次に開くファイルダイアログにパスを入力して確定する
@@ -79,7 +86,7 @@ Public Class FileTests
             Assert.True(f.IsDisposed)
         Finally
             f.Dispose()
-            Directory.Delete(dir, True)
+            RemoveSaved()
         End Try
     End Sub
 
