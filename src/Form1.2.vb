@@ -88,8 +88,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub eve_0101(ByVal sender As Object, ByVal e As System.EventArgs) Handles Opt_0103.CheckedChanged, Opt_0104.CheckedChanged, Opt_0105.CheckedChanged
-        ' Only Opt_0105 enables Txt_0101. Every other sender enables Txt_0103 instead.
-        If sender Is Opt_0105 Then
+        ' Only Opt_0105 enables Txt_0101; otherwise Txt_0103 is enabled. The checked state is read
+        ' rather than the sender, since Mono raises the unchecked button's event last.
+        If Opt_0105.Checked Then
             Txt_0101.Enabled = True
             Txt_0103.Enabled = False
 
@@ -769,7 +770,70 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub Btn_0302_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_0302.Click
+        If ed_mode <> 0 Then
+            ed_mode = 0
+            Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+            Call myPainting(g)
+            g.Dispose()
+        End If
+        ToolStripStatusLabel1.Text = "移動する改良体を選択してください。"
+        kt_mode = 1
+    End Sub
+
+    ''' <summary>
+    ''' 改良体 (Tp 6/7) の移動。kt_mode 1 の時、選択 (ed_mode 1)、基準点 (ed_mode 3, oldx/oldy)、
+    ''' 移動先の順にクリックする。右クリックで取り消し。
+    ''' </summary>
     Private Sub kairyou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+        Dim gx, gy, xx, yy As Double
+        ' 空のプロンプトは他の操作でコマンドが終わったことを示す
+        If kt_mode <> 1 Or ToolStripStatusLabel1.Text = "" Then Exit Sub
+
+        gx = x / D_scl + x_min
+        gy = y_max - y / D_scl
+        xx = gx
+        yy = gy
+        If sw = 2 Then
+            '   取り消し
+            ed_mode = 0
+            kt_mode = 0
+            ToolStripStatusLabel1.Text = ""
+        ElseIf ed_mode = 0 Then
+            '   改良体の選択
+            body_no = sel_pnt(gx, gy, 10 / D_scl)
+            If body_no < 0 Then Exit Sub
+            If cbdy.bl(body_no).a.Tp <> 6 And cbdy.bl(body_no).a.Tp <> 7 Then Exit Sub
+            ed_mode = 1
+            ToolStripStatusLabel1.Text = "基準点を指示してください。"
+        ElseIf ed_mode = 1 Then
+            '   基準点 (近くの角に合わせる)
+            Call sel_kpt(gx, gy, 10 / D_scl, xx, yy, body_no)
+            oldx = xx
+            oldy = yy
+            ed_mode = 3
+            ToolStripStatusLabel1.Text = "移動先を指示してください。"
+        ElseIf ed_mode = 3 Then
+            '   移動先 (近くの角に合わせる)
+            Call sel_kpt(gx, gy, 10 / D_scl, xx, yy, -1)
+            With cbdy.bl(body_no).b
+                .Gx = .Gx + xx - oldx
+                .Gy = .Gy + yy - oldy
+                .bx = .bx + xx - oldx
+                .by = .by + yy - oldy
+                .Cx = .Cx + xx - oldx
+                .Cy = .Cy + yy - oldy
+            End With
+            Call blk_point(body_no)
+            Call Dialog8.kjb_set()
+            ed_mode = 0
+            ToolStripStatusLabel1.Text = "移動する改良体を選択してください。"
+            Call zentai_Click()
+            Exit Sub
+        End If
+        Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+        Call myPainting(g)
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -805,7 +869,73 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub Btn_0701_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_0701.Click, Btn_0702.Click, Btn_0703.Click, Btn_0704.Click
+        If ed_mode <> 0 Then
+            ed_mode = 0
+            Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+            Call myPainting(g)
+            g.Dispose()
+        End If
+
+        '   sn_mode 1:追加(水色) 2:削除(水色) 3:追加(黄緑) 4:削除(黄緑)
+        If sender Is Btn_0701 Then
+            sn_mode = 1
+            ToolStripStatusLabel1.Text = "追加するタテ線位置(水色)を指示してください。"
+        End If
+
+        If sender Is Btn_0702 Then
+            sn_mode = 2
+            ToolStripStatusLabel1.Text = "削除するタテ線位置(水色)を選択してください。"
+        End If
+
+        If sender Is Btn_0703 Then
+            sn_mode = 3
+            ToolStripStatusLabel1.Text = "追加するタテ線位置(黄緑)を指示してください。"
+        End If
+
+        If sender Is Btn_0704 Then
+            sn_mode = 4
+            ToolStripStatusLabel1.Text = "削除するタテ線位置(黄緑)を選択してください。"
+        End If
+    End Sub
+
     Private Sub sunpou_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+        Dim k, no, i As Integer
+        Dim wx, wy As Double
+
+        If sw = 2 Then
+            '   右クリックでコマンド終了
+            sn_mode = 0
+            ToolStripStatusLabel1.Text = ""
+        ElseIf sn_mode > 0 And ToolStripStatusLabel1.Text <> "" Then
+            k = (sn_mode - 1) \ 2
+            wx = x / D_scl + x_min
+            wy = y_max - y / D_scl
+            If sn_mode Mod 2 = 1 Then
+                '   追加 (近くにﾌﾞﾛｯｸの角があればその点)
+                If csp.Np(k) >= 50 Then
+                    MessageBox.Show("タテ線位置の数が最大値(" & Str(50) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+                Call sel_kpt(wx, wy, 5 / D_scl, wx, wy, -1)
+                csp.xx(k, csp.Np(k)) = wx
+                csp.yy(k, csp.Np(k)) = wy
+                csp.Np(k) = csp.Np(k) + 1
+            Else
+                '   削除 (後の点を詰める)
+                no = sel_spt(wx, wy, 5 / D_scl, k)
+                If no < 0 Then Exit Sub
+                For i = no To csp.Np(k) - 2
+                    csp.xx(k, i) = csp.xx(k, i + 1)
+                    csp.yy(k, i) = csp.yy(k, i + 1)
+                Next i
+                csp.Np(k) = csp.Np(k) - 1
+            End If
+        End If
+
+        Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+        Call myPainting(g)
+        g.Dispose()
     End Sub
 
     Private Sub Pic_01_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_01.MouseDown
@@ -851,6 +981,112 @@ Partial Public Class Form1
     End Sub
 
     Private Sub hontai_edit(ByVal sw As Integer, ByVal x As Integer, ByVal y As Integer)
+        '   ｺﾏﾝﾄﾞは Btn_0203～0207 が表示したﾌﾟﾛﾝﾌﾟﾄ。ed_mode は手順:
+        '   0 ﾌﾞﾛｯｸ選択待ち、1 ﾌﾞﾛｯｸ選択済 (次は基点かNo位置)、3/4 基点指示済 (次は移動先/複写先)
+        Dim cmd As String = ToolStripStatusLabel1.Text
+        Dim wx, wy, xx, yy, dx, dy As Double
+        Dim no As Integer
+        If cmd = "" Then Exit Sub
+        '   画面座標→実座標 (ﾋﾟｯｸは10ﾋﾟｸｾﾙ以内)
+        wx = x / D_scl + x_min
+        wy = y_max - y / D_scl
+        xx = wx : yy = wy
+
+        If sw = 2 Then
+            '   右ｸﾘｯｸ: 選択の取消し
+            ed_mode = 0
+        ElseIf ed_mode = 0 Then
+            '   ﾌﾞﾛｯｸの選択 (No位置で選ぶ。改良体 Tp 6, 7 は除く)
+            no = sel_pnt(wx, wy, 10 / D_scl)
+            If no < 0 Then Exit Sub
+            If cbdy.bl(no).a.Tp = 6 Or cbdy.bl(no).a.Tp = 7 Then Exit Sub
+            body_no = no
+            If cmd.StartsWith("編集") Then
+                Dim DR As System.Windows.Forms.DialogResult
+                If cbdy.bl(no).a.Tp = 0 Or cbdy.bl(no).a.Tp = 1 Or cbdy.bl(no).a.Tp = 4 Then
+                    Dim box As New Dialog3(1)
+                    DR = box.ShowDialog()
+                    box.Dispose()
+                Else
+                    Dim box As New Dialog5(1)
+                    DR = box.ShowDialog()
+                    box.Dispose()
+                End If
+                If DR <> Windows.Forms.DialogResult.Cancel Then Call zentai_Click()
+                Exit Sub
+            End If
+            ed_mode = 1
+            If cmd.StartsWith("削除") Then
+                Dim g1 As Graphics = Graphics.FromImage(Pic_01.Image)
+                Call myPainting(g1)
+                g1.Dispose()
+                ed_mode = 0
+                If MessageBox.Show("選択したブロックを削除しますか？", "削除確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                    cbdy.bl(no) = Dialog3.blk_empty()
+                    Call zentai_Click()
+                    Exit Sub
+                End If
+            End If
+        ElseIf cmd.StartsWith("No位置") Then
+            '   No位置 (記号の表示点) の移動
+            Select Case cbdy.bl(body_no).a.Tp
+                Case 2, 3 : cbdy.bl(body_no).a.bx = wx : cbdy.bl(body_no).a.by = wy
+                Case 4 : cbdy.bl(body_no).c.bx = wx : cbdy.bl(body_no).c.by = wy
+                Case 5 : cbdy.bl(body_no).d.bx = wx : cbdy.bl(body_no).d.by = wy
+                Case 8 : cbdy.bl(body_no).e.bx = wx : cbdy.bl(body_no).e.by = wy
+                Case Else : cbdy.bl(body_no).b.bx = wx : cbdy.bl(body_no).b.by = wy
+            End Select
+            ed_mode = 0
+            Call zentai_Click()
+            Exit Sub
+        ElseIf ed_mode = 1 Then
+            '   基点 (選択ﾌﾞﾛｯｸの頂点、なければｸﾘｯｸ位置)
+            Call sel_kpt(wx, wy, 10 / D_scl, xx, yy, body_no)
+            oldx = xx : oldy = yy
+            ed_mode = IIf(cmd.StartsWith("移動"), 3, 4)
+        Else
+            '   移動先 (いずれかのﾌﾞﾛｯｸの頂点、なければｸﾘｯｸ位置)
+            Call sel_kpt(wx, wy, 10 / D_scl, xx, yy, -1)
+            dx = xx - oldx : dy = yy - oldy
+            no = body_no
+            If ed_mode = 4 Then
+                '   複写先は最初の空きﾌﾞﾛｯｸ
+                For no = 0 To 19
+                    If cbdy.bl(no).a.Tp = -1 Then Exit For
+                Next
+                ed_mode = 0
+                If no = 20 Then
+                    MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(20) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Dim g2 As Graphics = Graphics.FromImage(Pic_01.Image)
+                    Call myPainting(g2)
+                    g2.Dispose()
+                    Exit Sub
+                End If
+                cbdy.bl(no) = Dialog3.blk_copy(cbdy.bl(body_no))
+                Blk_Name(no) = no
+            End If
+            With cbdy.bl(no)
+                Select Case .a.Tp
+                    Case 2, 3
+                        .a.Gx += dx : .a.Gy += dy : .a.bx += dx : .a.by += dy : .a.Cx += dx : .a.Cy += dy
+                    Case 4
+                        .c.Gx += dx : .c.Gy += dy : .c.bx += dx : .c.by += dy : .c.Cx += dx : .c.Cy += dy
+                    Case 5
+                        .d.Gx += dx : .d.Gy += dy : .d.bx += dx : .d.by += dy : .d.Cx += dx : .d.Cy += dy
+                    Case 8
+                        .e.Gx += dx : .e.Gy += dy : .e.bx += dx : .e.by += dy : .e.Cx += dx : .e.Cy += dy
+                    Case Else
+                        .b.Gx += dx : .b.Gy += dy : .b.bx += dx : .b.by += dy : .b.Cx += dx : .b.Cy += dy
+                End Select
+            End With
+            Call blk_point(no)
+            ed_mode = 0
+            Call zentai_Click()
+            Exit Sub
+        End If
+        Dim g As Graphics = Graphics.FromImage(Pic_01.Image)
+        Call myPainting(g)
+        g.Dispose()
     End Sub
 
 End Class
