@@ -27,6 +27,23 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub NetworkKeyAsksTheLicenceServerWhichRefuses()
+        Dim key As String = Path.Combine(ProgramDir, "AECPRO.KEY")
+        File.WriteAllLines(key, {"ABCDEFGHIJKL", "2"})
+        Dim f As Form1 = Nothing
+        Try
+            f = StartForm()
+            Assert.Equal(2, NetMode)
+            Assert.Equal(-1, SP_MODE)
+            Assert.False(f.安定計算ToolStripMenuItem.Enabled)
+            Assert.False(f.ToolStripButton4.Enabled)
+        Finally
+            If f IsNot Nothing Then f.Dispose()
+            File.Delete(key)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ToolbarAndMenuSwitchViews()
         Dim f As Form1 = StartForm()
         Try
@@ -201,6 +218,38 @@ Public Class MainWindowTests
         Finally
             f.Dispose()
             Directory.Delete(d, True)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub OptionsEnableTheirBoxes()
+        Dim f As Form1 = StartForm()
+        Try
+            ' 杭式だけが改良率を使う (Mono でも最後に選んだボタンの状態になる)
+            f.Opt_0105.Checked = True
+            Assert.True(f.Txt_0101.Enabled)
+            Assert.False(f.Txt_0103.Enabled)
+            Assert.True(f.Pic_0102.Visible)
+            f.Opt_0103.Checked = True
+            Assert.False(f.Txt_0101.Enabled)
+            Assert.True(f.Txt_0103.Enabled)
+            Assert.False(f.Pic_0102.Visible)
+            ' 相対水位は施工法 1 だけ
+            f.Opt_0202.Checked = True
+            Assert.False(f.Txt_0205.Enabled)
+            f.Opt_0201.Checked = True
+            Assert.True(f.Txt_0205.Enabled)
+            ' 検討しないときは仮設鋼矢板の入力は使えない
+            f.Chk_0201.Checked = False
+            Assert.False(f.Gpb_0201.Enabled)
+            Assert.False(f.Txt_0201.Enabled)
+            ' 波圧を計算で求めるときは入力不可
+            f.Opt_0301.Checked = True
+            f.Opt_0303.Checked = True
+            Assert.False(f.Txt_0331.Enabled)
+            f.Opt_0304.Checked = True
+            Assert.True(f.Txt_0331.Enabled)
+        Finally
+            f.Dispose()
         End Try
     End Sub
 End Class
