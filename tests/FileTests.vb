@@ -21,29 +21,6 @@ Public Class FileTests
         Next
     End Sub
 
-    ' 次に開くファイルダイアログにパスを入力して確定する
-    Private Shared Sub AnswerFileDialog(ByVal fullPath As String)
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().FullName.Contains("DialogForm"))
-                                If dlg Is Nothing Then Exit Sub
-                                tm.Stop()
-                                tm.Dispose()
-                                Dim combos = New List(Of ComboBox)
-                                Dim walk As Action(Of Control) = Nothing
-                                walk = Sub(c)
-                                           For Each cc As Control In c.Controls
-                                               If TypeOf cc Is ComboBox AndAlso DirectCast(cc, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then combos.Add(cc)
-                                               walk(cc)
-                                           Next
-                                       End Sub
-                                walk(dlg)
-                                combos(0).Text = fullPath
-                                dlg.AcceptButton.PerformClick()
-                            End Sub
-        tm.Start()
-    End Sub
-
     <Fact>
     Public Sub SaveAsSaveNewOpenAndRecentFiles()
         Dim f As Form1 = StartForm()

@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -36,6 +37,34 @@ Public Module Helpers
                                         Exit Sub
                                     End If
                                 Next
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ' 次に出るメッセージボックス (Mono では MessageBoxForm) に answer で答え、本文を texts に残す
+    Public Sub WhenMessageShows(ByVal answer As DialogResult, ByVal texts As List(Of String))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                                If box Is Nothing Then Exit Sub
+                                tm.Stop()
+                                tm.Dispose()
+                                texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
+                                box.DialogResult = answer
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ' 次に開くファイルダイアログ (Mono の管理フォーム) にパスを入力して確定する
+    Public Sub AnswerFileDialog(ByVal fullPath As String)
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().FullName.Contains("DialogForm"))
+                                If dlg Is Nothing Then Exit Sub
+                                tm.Stop()
+                                tm.Dispose()
+                                dlg.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fullPath
+                                dlg.AcceptButton.PerformClick()
                             End Sub
         tm.Start()
     End Sub

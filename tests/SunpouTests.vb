@@ -93,11 +93,11 @@ Public Class SunpouTests
         Try
             csp.Np(0) = 50
             f.Btn_0701.PerformClick()
-            Dim shown As String = Nothing
-            CloseMessageWhenShown(f, Sub(t) shown = t)
+            Dim shown As New List(Of String)
+            WhenMessageShows(DialogResult.OK, shown)
             ClickAt(f, 1, 8, 1)
             Assert.Equal(50, csp.Np(0))
-            Assert.Equal("エラー", shown)
+            Assert.StartsWith("タテ線位置の数が最大値", shown.Single())
         Finally
             f.Dispose()
         End Try
@@ -126,22 +126,5 @@ Public Class SunpouTests
             f.Dispose()
             File.Delete(name + ".BSJ") : File.Delete(name + ".BBJ")
         End Try
-    End Sub
-
-    ' MessageBox (Form1 以外に表示されたフォーム) の題を渡して閉じる
-    Private Sub CloseMessageWhenShown(ByVal main As Form, ByVal act As Action(Of String))
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each frm As Form In Application.OpenForms
-                                    If frm IsNot main AndAlso frm.Visible Then
-                                        tm.Stop()
-                                        tm.Dispose()
-                                        act(frm.Text)
-                                        frm.Close()
-                                        Exit Sub
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
     End Sub
 End Class

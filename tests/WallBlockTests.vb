@@ -27,22 +27,6 @@ Public Class WallBlockTests
         CallPrivate(f, "Pic_01_MouseDown", f.Pic_01, e)
     End Sub
 
-    ' 次に出るメッセージボックスに answer で答え、その見出しを captions に残す
-    Private Sub WhenMessageShows(ByVal answer As DialogResult, ByVal captions As List(Of String))
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each frm As Form In Application.OpenForms
-                                    If frm.GetType().Name = "MessageBoxForm" AndAlso frm.Visible Then
-                                        tm.Stop() : tm.Dispose()
-                                        captions.Add(frm.Text)
-                                        frm.DialogResult = answer
-                                        Exit Sub
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-    End Sub
-
     <Fact>
     Public Sub AddsRectangleAndPolygon()
         Dim f As Form1 = StartWall()
@@ -276,7 +260,7 @@ Public Class WallBlockTests
             ClickAt(f, 0, 0)
             WhenMessageShows(DialogResult.OK, seen)
             ClickAt(f, 4, 0)
-            Assert.Equal({"エラー"}, seen)
+            Assert.StartsWith("ﾌﾞﾛｯｸ数が最大値", seen.Single())
             Assert.Equal(before, cbdy.bl(20).a.Tp)
             Assert.Equal(0, f.ed_mode)
         Finally
