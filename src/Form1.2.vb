@@ -258,7 +258,7 @@ Partial Public Class Form1
         End If
 
         ToolStripStatusLabel1.Text = ""
-        Me.ActiveControl = Nothing
+        Me.Focus()
 
         ' This is set after ActiveControl is cleared, so that the design-condition tab is reloaded
         ' before being shown.
@@ -589,7 +589,13 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Pic_01_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_01.MouseWheel
+    ' Mono delivers the wheel to the focused control, with the position within the control under the
+    ' pointer, so the form takes the focus while the pointer is over the picture.
+    Private Sub Pic_01_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_01.MouseEnter
+        Me.Focus()
+    End Sub
+
+    Private Sub Pic_01_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_01.MouseWheel, Me.MouseWheel
         Dim g As Graphics
         g = Graphics.FromImage(Pic_01.Image)
 
