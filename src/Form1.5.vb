@@ -624,9 +624,9 @@ ST_DIR:
         f.ShowDialog()
         f.Dispose()
 
-        ' The About dialog can change NetMode, so the menu state is rechecked afterwards; a
-        ' negative NetMode disables it.
-        If NetMode < 0 Then
+        ' The menu state is rechecked afterwards by Sp_Pro_Menu_Check's rule: a negative NetMode
+        ' or an SP_MODE of 0 or less disables it (frmAbout changes neither).
+        If NetMode < 0 Or SP_MODE <= 0 Then
             安定計算ToolStripMenuItem.Enabled = False
         Else
             安定計算ToolStripMenuItem.Enabled = True
