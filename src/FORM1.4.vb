@@ -643,7 +643,7 @@ err_sv:
         ' reading the file raise normally.
         On Error GoTo err_op_end
         'ファイル・オープンのダイアログを表示
-        OpenFileDialog1.Filter = "ﾃﾞｰﾀ ﾌｧｲﾙ (*.bsj)|*.bsj|重力式防波堤6ﾃﾞｰﾀ ﾌｧｲﾙ (*.cj3)|*.cj3"
+        OpenFileDialog1.Filter = "ﾃﾞｰﾀ ﾌｧｲﾙ (*.bsj)|*.bsj;*.BSJ|重力式防波堤6ﾃﾞｰﾀ ﾌｧｲﾙ (*.cj3)|*.cj3"
         OpenFileDialog1.FileName = "無題"
         OpenFileDialog1.InitialDirectory = CDMB_OPEN_PATH
         If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
