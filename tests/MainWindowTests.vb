@@ -37,9 +37,35 @@ Public Class MainWindowTests
             Assert.Equal(-1, SP_MODE)
             Assert.False(f.安定計算ToolStripMenuItem.Enabled)
             Assert.False(f.ToolStripButton4.Enabled)
+            ' バージョン情報を閉じた後も使用不可のまま
+            WhenDialogShows(Of frmAbout)(Sub(d) d.OK_Button.PerformClick())
+            f.MenuItem_HelpV.PerformClick()
+            Assert.False(f.安定計算ToolStripMenuItem.Enabled)
+            Assert.False(f.ToolStripButton4.Enabled)
         Finally
             If f IsNot Nothing Then f.Dispose()
             File.Delete(key)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TickedVersionCheckRunsTheUpdaterBeforeTheMainWindow()
+        ' 実行を記録して 3 (AutoVerUp が引き継ぐ) で終わる更新プログラム
+        Dim updater As String = Path.Combine(ProgramDir, "AutoVerUp.exe")
+        Dim ran As String = Path.Combine(ProgramDir, "updater.ran")
+        File.WriteAllText(updater, "#!/bin/sh" & vbLf & "echo > updater.ran" & vbLf & "exit 3" & vbLf)
+        Process.Start("chmod", "+x " & updater).WaitForExit()
+        SaveSetting("Cdmb_win3", "Settings", "VerCheckFlag", "True")
+        Try
+            Dim p As Process = Process.Start("mono", Path.Combine(ProgramDir, "WindowsApplication1.exe"))
+            Dim ended As Boolean = p.WaitForExit(60000)
+            If Not ended Then p.Kill()
+            Assert.True(File.Exists(ran))
+            Assert.True(ended)
+        Finally
+            SaveSetting("Cdmb_win3", "Settings", "VerCheckFlag", "False")
+            File.Copy(Path.Combine(ProgramDir, "PRN_SJK.EXE"), updater, True)
+            File.Delete(ran)
         End Try
     End Sub
 
