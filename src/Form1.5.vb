@@ -624,13 +624,8 @@ ST_DIR:
         f.ShowDialog()
         f.Dispose()
 
-        ' The menu state is rechecked afterwards by Sp_Pro_Menu_Check's rule: a negative NetMode
-        ' or an SP_MODE of 0 or less disables it (frmAbout changes neither).
-        If NetMode < 0 Or SP_MODE <= 0 Then
-            安定計算ToolStripMenuItem.Enabled = False
-        Else
-            安定計算ToolStripMenuItem.Enabled = True
-        End If
+        ' The menu state is rechecked afterwards by the licence rule (frmAbout changes neither value).
+        Call Sp_Pro_Menu_Check()
     End Sub
 
     ''' <summary>
