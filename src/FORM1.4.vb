@@ -458,8 +458,9 @@ process_end:
         SaveFileDialog1.Filter = "ﾃﾞｰﾀ ﾌｧｲﾙ (*.bsj)|*.bsj"
         SaveFileDialog1.Title = "保存先のファイルを選択してください"
 
-        ' A name restored by open_Click has no extension, so ".bsj" is added back.
-        If SaveFileDialog1.FileName <> "無題" Then
+        ' A name restored by open_Click has no extension, so ".bsj" is added back. A name left by
+        ' an earlier Save As already ends in ".bsj" and is kept.
+        If SaveFileDialog1.FileName <> "無題" And LCase(VB.Right(SaveFileDialog1.FileName, 4)) <> ".bsj" Then
             SaveFileDialog1.FileName = SaveFileDialog1.FileName + ".bsj"
         End If
         SaveFileDialog1.InitialDirectory = CDMB_OPEN_PATH

@@ -55,7 +55,7 @@ Public Module Helpers
         tm.Start()
     End Sub
 
-    ' 次に開くファイルダイアログ (Mono の管理フォーム) にパスを入力して確定する
+    ' 次に開くファイルダイアログ (Mono の管理フォーム) にパスを入力して確定する (Nothing なら示された名前のまま)
     Public Sub AnswerFileDialog(ByVal fullPath As String)
         Dim tm As New Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
@@ -63,7 +63,7 @@ Public Module Helpers
                                 If dlg Is Nothing Then Exit Sub
                                 tm.Stop()
                                 tm.Dispose()
-                                dlg.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fullPath
+                                If fullPath IsNot Nothing Then dlg.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fullPath
                                 dlg.AcceptButton.PerformClick()
                             End Sub
         tm.Start()
