@@ -143,11 +143,15 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Runs for both option buttons. By the time Click fires the radio button's Checked state
-    ''' already shows the new mode, so the values on screen belong to the other mode.
+    ''' already shows the new mode, so the values on screen belong to the other mode. A click on
+    ''' the option already chosen leaves the boxes and both modes' values as they are; Lbl_0307
+    ''' names the mode that the boxes hold.
     ''' </summary>
     Private Sub Opt_0305_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Opt_0305.Click, Opt_0306.Click
 
         Dim i As Integer, j As Integer
+
+        If (Lbl_0307.Text = "波圧合力(kN/m)") = Opt_0305.Checked Then Exit Sub
 
         '制振目標入力の配列番号を求める
         i = Tab_0101.SelectedIndex

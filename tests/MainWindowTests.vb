@@ -139,6 +139,11 @@ Public Class MainWindowTests
             f.Opt_0305.PerformClick()
             Assert.Equal(3, nami(0, 2).dousui(0))
             Assert.Equal("7.000", f.Txt_0331.Text)
+            ' 選ばれている方をもう一度押しても、表示も保存された値も変わらない
+            f.Txt_0331.Text = "8"
+            f.Opt_0305.PerformClick()
+            Assert.Equal("8", f.Txt_0331.Text)
+            Assert.Equal(3, nami(0, 2).dousui(0))
         Finally
             f.Dispose()
         End Try
