@@ -158,6 +158,7 @@ Module Module3
             ReDim Swb(4)
             ReDim Swc(4)
             ReDim Hd(4)
+            ReDim Tt(4)
             ReDim ll(4)
             ReDim Gh(4)
             ReDim Gd(4)
