@@ -2144,9 +2144,11 @@ Module Module1
 ' 65536 is the critical icon with the box set to the foreground.
 openerr:
         MsgBox("条件ﾌｧｲﾙ(.BSJ)が読み込み出来ません。", 0 + 16 + 65536, "異常終了")
+        If Bsj_infile IsNot Nothing Then Bsj_infile.Close()
         Exit Sub
 bblokkerr:
         MsgBox("壁体構成ﾌﾞﾛｯｸﾌｧｲﾙ(.BBJ)が読み込み出来ません。", 0 + 16 + 65536, "異常終了")
+        If Bbj_infile IsNot Nothing Then Bbj_infile.Close()
     End Sub
     ''' <summary>
     ''' Returns the text before the first comma and removes that text and the comma from rd_msg.
@@ -2182,8 +2184,9 @@ bblokkerr:
     ''' <summary>
     ''' Reads the factors from the fixed-column table CDMB_PATH\sj_keisu instead of computing them.
     ''' The first line is a header. Each row holds the angle in characters 1 to 4, wnr in 5 to 12
-    ''' and wnq in 13 to 16, so a row needs 16 characters. The match is on Fix(nfai), so 32.9 looks
-    ''' up 32. There is no error handler, so a missing file raises to the caller.
+    ''' and wnq in 13 to 16; a row cut short after wnr reads what is there. The match is on
+    ''' Fix(nfai), so 32.9 looks up 32. There is no error handler, so a missing file raises to the
+    ''' caller.
     ''' </summary>
     Sub keisan2(ByVal nfai As Double, ByRef wnr As Double, ByRef wnq As Double)
         Dim SJ_filename As String
@@ -2199,7 +2202,7 @@ bblokkerr:
             If File_msg.Length < 12 Then Exit Do
             k = Val(File_msg.Substring(0, 4))
             wnr = Val(File_msg.Substring(4, 8))
-            wnq = Val(File_msg.Substring(12, 4))
+            wnq = Val(Mid(File_msg, 13, 4))
             If k = Fix(nfai) Then
                 Exit Do
             Else
@@ -3021,6 +3024,7 @@ bbwr_err:
             MsgBox("計算用壁体構成ﾌﾞﾛｯｸﾌｧｲﾙ(CDMBBLK)に書き込み出来ません。", MsgBoxStyle.Exclamation)
         End If
         sw = -1
+        If bbj_outfile IsNot Nothing Then bbj_outfile.Close()
         Exit Sub
 
     End Sub
