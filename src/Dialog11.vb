@@ -182,6 +182,7 @@ Public Class Dialog11
 L0:
         msg = "計算結果ﾌｧｲﾙ(CAL_ANZ.DAT)が読み込み出来ません。"
         MsgBox(msg, MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxSetForeground, "異常終了")
+        If objReader IsNot Nothing Then objReader.Close()
         Me.Close()
     End Sub
     Sub kk_string(ByRef kk As String, ByVal r As Double, ByVal S As Double, ByRef sw As String)

@@ -530,6 +530,8 @@ Partial Public Class Form1
                 g.DrawString(itext, sfont, abrush, X0 + 6, Y0 - 7)
             End If
         Next i
+        abrush.Dispose()
+        sfont.Dispose()
 
     End Sub
 
@@ -620,10 +622,10 @@ Partial Public Class Form1
             ' Shrinking stops once D_scl is below 1 and growing stops once it is above 999. Either
             ' way the method returns with nothing redrawn.
             If e.Delta < 0 Then
-                If D_scl < 1 Then Exit Sub
+                If D_scl < 1 Then g.Dispose() : Exit Sub
                 D_scl = D_scl * 0.8
             Else
-                If D_scl > 999 Then Exit Sub
+                If D_scl > 999 Then g.Dispose() : Exit Sub
                 D_scl = D_scl * 1.25
             End If
             ' Zoom keeps the world point under the pointer fixed. Example: D_scl=10, x_min=0,
@@ -633,9 +635,9 @@ Partial Public Class Form1
             y_max = b + MY1 / D_scl
 
             Call myPainting(g)
-            g.Dispose()
 
         End If
+        g.Dispose()
         '########2013.01.09　プロット表示をマウスのポインターを中心にした為##################
     End Sub
 

@@ -111,7 +111,7 @@ Module Module2
         If cbdy.bl(No).a.Tp = 0 _
             Or cbdy.bl(No).a.Tp = 6 Then
             ' Point 0 starts and closes the polygon, so nothing is drawn when it is unset.
-            If cbdy.bl(No).b.x(0) = 9999 Or cbdy.bl(No).b.y(0) = 9999 Then Exit Sub
+            If cbdy.bl(No).b.x(0) = 9999 Or cbdy.bl(No).b.y(0) = 9999 Then p.Dispose() : Exit Sub
             dx2 = Fix((cbdy.bl(No).b.x(0) + cbdy.bl(No).b.Gx - x_min) * D_scl)
             dy2 = Fix((y_max - cbdy.bl(No).b.y(0) - cbdy.bl(No).b.Gy) * D_scl)
             dx = dx2
@@ -130,7 +130,7 @@ Module Module2
             Or cbdy.bl(No).a.Tp = 7 Then
             ' For Tp 1 and 7 the four corners sit in slots 10 to 13 as absolute coordinates
             ' written by blk_point. Slot 0 holds the width and height, not a corner.
-            If cbdy.bl(No).b.x(10) = 9999 Or cbdy.bl(No).b.y(10) = 9999 Then Exit Sub
+            If cbdy.bl(No).b.x(10) = 9999 Or cbdy.bl(No).b.y(10) = 9999 Then p.Dispose() : Exit Sub
             dx2 = Fix((cbdy.bl(No).b.x(10) - x_min) * D_scl)
             dy2 = Fix((y_max - cbdy.bl(No).b.y(10)) * D_scl)
             dx = dx2
@@ -353,8 +353,8 @@ Module Module2
         Dim Blk_No As String
         ' The letter cycles through A to Z: Blk_Name 0 gives "A" and 27 gives "B".
         Blk_No = Chr(65 + Blk_Name(No) Mod 26)
-        ' The prime mark depends on the slot index No, not on Blk_Name.
-        If No > 25 Then Blk_No = Blk_No & "'"
+        ' A Blk_Name past Z gets a prime mark, so 26 gives "A'".
+        If Blk_Name(No) > 25 Then Blk_No = Blk_No & "'"
         If cbdy.bl(No).a.Tp = 0 Or cbdy.bl(No).a.Tp = 1 _
             Or cbdy.bl(No).a.Tp = 6 Or cbdy.bl(No).a.Tp = 7 Then
             dx = Fix((cbdy.bl(No).b.bx - x_min) * D_scl)
@@ -440,7 +440,7 @@ Module Module2
         Next ibn
         For ipsw = 0 To 1
             For ip = 0 To d_pnt(ipsw).Nd - 1
-                If d_pnt(ipsw).xd(ip) <> 9999 And (d_pnt(ipsw).yd(ip) <> 9999 Or d_pnt(ipsw).yd(ip) > -9900) Then
+                If d_pnt(ipsw).xd(ip) <> 9999 And (d_pnt(ipsw).yd(ip) <> 9999 And d_pnt(ipsw).yd(ip) > -9900) Then
                     dx = Fix((d_pnt(ipsw).xd(ip) - x_min) * D_scl)
                     dy = Fix((y_max - d_pnt(ipsw).yd(ip)) * D_scl)
                     g.FillRectangle(sb, dx - 4, dy - 4, 8, 8)
@@ -1464,26 +1464,30 @@ Module Module2
     ''' </summary>
     Public Sub blk_mid_pnt(No As Integer)
         If cbdy.bl(No).a.Tp = 0 Or cbdy.bl(No).a.Tp = 6 Then
-            ' The sum of the set points is divided by Np. An Np of 0 leaves bx and by unchanged.
+            ' The label point is the mean of the set points. With none set, bx and by stay
+            ' unchanged.
             If cbdy.bl(No).b.Np > 0 Then
-                Dim pdm As Integer, pdmx As Double, pdmy As Double
-                pdmx = 0 : pdmy = 0
+                Dim pdm As Integer, pdmx As Double, pdmy As Double, pdmn As Integer
+                pdmx = 0 : pdmy = 0 : pdmn = 0
                 For pdm = 0 To cbdy.bl(No).b.Np - 1
                     If cbdy.bl(No).b.x(pdm) <> 9999 And cbdy.bl(No).b.y(pdm) <> 9999 Then
                         pdmx = pdmx + cbdy.bl(No).b.x(pdm) + cbdy.bl(No).b.Gx
                         pdmy = pdmy + cbdy.bl(No).b.y(pdm) + cbdy.bl(No).b.Gy
+                        pdmn = pdmn + 1
                     End If
                 Next pdm
-                cbdy.bl(No).b.bx = pdmx / cbdy.bl(No).b.Np
-                cbdy.bl(No).b.by = pdmy / cbdy.bl(No).b.Np
+                If pdmn > 0 Then
+                    cbdy.bl(No).b.bx = pdmx / pdmn
+                    cbdy.bl(No).b.by = pdmy / pdmn
+                End If
             End If
         ElseIf cbdy.bl(No).a.Tp = 1 Or cbdy.bl(No).a.Tp = 7 Then
             cbdy.bl(No).b.bx = cbdy.bl(No).b.x(0) * 0.5 + cbdy.bl(No).b.Gx
             cbdy.bl(No).b.by = cbdy.bl(No).b.y(0) * 0.5 + cbdy.bl(No).b.Gy
         ElseIf cbdy.bl(No).a.Tp = 2 Or cbdy.bl(No).a.Tp = 3 Then
-            ' Both branches take the middle of the top width b(0). Swa 5 drops the b(1) shift,
-            ' matching the zeroed b(1) from blk_point.
-            If cbdy.bl(No).a.Swa = 5 Then
+            ' Both branches take the middle of the top width b(0). As in blk_point, only Swa up to
+            ' 4 shifts it right by b(1).
+            If cbdy.bl(No).a.Swa >= 5 Then
                 cbdy.bl(No).a.bx = cbdy.bl(No).a.b(0) * 0.5 + cbdy.bl(No).a.Gx
                 cbdy.bl(No).a.by = cbdy.bl(No).a.h(0) * 0.5 + cbdy.bl(No).a.Gy
             Else
@@ -1522,6 +1526,7 @@ Module Module2
         For ix = 0 To 1
             If ix = 1 Then
                 sb.Color = Color.Lime
+                sp.Dispose()
                 sp = New Pen(Color.Lime, 1)
             End If
             For ip = 0 To csp.Np(ix) - 1
@@ -1536,6 +1541,9 @@ Module Module2
                 g.DrawString(myStr, f, sb, dx - 14, dy - 7)
             Next ip
         Next ix
+        sb.Dispose()
+        f.Dispose()
+        sp.Dispose()
     End Sub
     ''' <summary>
     ''' Returns the index of the csp point in set Tp nearest to (gmx, gmy) within gosa, or -1 if

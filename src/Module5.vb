@@ -534,6 +534,7 @@ L3:
         Exit Sub
 L4:
         MsgBox("深層引き渡し用の計算結果ﾌｧｲﾙ(.SIN)が読み込み出来ません。重力式システムで再計算を行って下さい", MsgBoxStyle.Exclamation, "エラー")
+        rd_str.Close()
 
     End Sub
     ''' <summary>
