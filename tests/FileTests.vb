@@ -35,9 +35,8 @@ Public Class FileTests
             ' 上書き保存はダイアログ無しで同じファイルへ
             f.Txt_0120.Text = "保存A2"
             f.MenuItem_Save.PerformClick()
-            ' 2度目の名前を付けて保存は示された名前 (a.bsj) のままで、拡張子は重ならない
-            Dim asked As New List(Of String)
-            WhenMessageShows(DialogResult.Yes, asked)
+            ' 2度目の名前を付けて保存は示された名前 (a.bsj) のままで、拡張子は重ならない (上書きの確認が出ないよう先に消す)
+            File.Delete(Path.Combine(dir, "a.BSJ"))
             AnswerFileDialog(Nothing)
             f.MenuItem_SaveAs.PerformClick()
             Assert.EndsWith("a", f.Text)
