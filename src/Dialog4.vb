@@ -7,7 +7,7 @@ Public Class Dialog4
         Dim i, r As Integer
         Dim nm As String
         '   使用中のﾌﾞﾛｯｸのみ
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp >= 0 Then
                 Select Case cbdy.bl(i).a.Tp
                     Case 2, 3 : nm = cbdy.bl(i).a.Nm

@@ -12,7 +12,7 @@ Public Class Dialog8
 
         '   改良体のブロックを探す
         no = -1
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp = 6 Or cbdy.bl(i).a.Tp = 7 Then
                 no = i
                 Exit For
@@ -20,7 +20,7 @@ Public Class Dialog8
         Next
         '   無ければ最初の空きブロック
         If no = -1 Then
-            For i = 0 To 19
+            For i = 0 To M_BLK - 1
                 If cbdy.bl(i).a.Tp = -1 Then
                     no = i
                     Exit For
@@ -28,7 +28,7 @@ Public Class Dialog8
             Next
         End If
         If no = -1 Then
-            MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(20) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(M_BLK) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Exit Sub
         End If
@@ -136,7 +136,7 @@ Public Class Dialog8
         Dim i, ip, pst, ped As Integer
         Dim wx, wy, x1, x2, y1, y2 As Double
         x1 = 9999 : x2 = -9999 : y1 = 9999 : y2 = -9999
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp = 6 Or cbdy.bl(i).a.Tp = 7 Then
                 Call cal_blk_sted(i, pst, ped)
                 For ip = pst To ped - 1

@@ -391,7 +391,7 @@ Partial Public Class Form1
 
         ccst.Init()
         cbdy.Init()
-        For i = 0 To 20
+        For i = 0 To M_BLK
             Sh_Blk(i).Init()
         Next
 
@@ -442,7 +442,7 @@ Partial Public Class Form1
         g.Clear(Color.Black)
         '   ｸﾞﾗﾌｨｯｸの書き込み
 
-        For no = 0 To 19
+        For no = 0 To M_BLK - 1
             ' Slots with Tp below 0 are empty and are skipped.
             If cbdy.bl(no).a.Tp >= 0 Then
                 Call blk_dsp(g, no, 0)      '   blk_dsp.bas
@@ -568,7 +568,7 @@ Partial Public Class Form1
         MY1 = e.Y
         kidou = -1
         ' Coordinates are shown only once at least one block slot has a Tp other than -1.
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then
                 kidou = i
                 Exit For
@@ -607,7 +607,7 @@ Partial Public Class Form1
         MX1 = e.X
         MY1 = e.Y
         kidou = -1
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then
                 kidou = i
                 Exit For
@@ -685,7 +685,7 @@ Partial Public Class Form1
 
         Dim no As Integer
         'ブロック数が最大ブロックを超えないか、チェック
-        For no = 0 To 19
+        For no = 0 To M_BLK - 1
             If cbdy.bl(no).a.Tp = -1 Then
                 Exit For
             End If
@@ -693,8 +693,8 @@ Partial Public Class Form1
 
         ' The For loop leaves no at 20 only when all 20 slots are in use. Otherwise no is the
         ' first free slot, with Tp of -1.
-        If no = 20 Then
-            MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(20) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If no = M_BLK Then
+            MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(M_BLK) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
@@ -732,14 +732,14 @@ Partial Public Class Form1
 
         Dim no As Integer
         'ブロック数が最大ブロックを超えないか、チェック
-        For no = 0 To 19
+        For no = 0 To M_BLK - 1
             If cbdy.bl(no).a.Tp = -1 Then
                 Exit For
             End If
         Next
 
-        If no = 20 Then
-            MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(20) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If no = M_BLK Then
+            MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(M_BLK) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
@@ -950,7 +950,7 @@ Partial Public Class Form1
         '----------------------------　　'2012.12.02追加　壁体形状が確定する迄マウス操作させない――（２）
         Dim i, kidou As Integer
         kidou = -1
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then
                 kidou = i
                 Exit For
@@ -1059,12 +1059,12 @@ Partial Public Class Form1
             no = body_no
             If ed_mode = 4 Then
                 '   複写先は最初の空きﾌﾞﾛｯｸ
-                For no = 0 To 19
+                For no = 0 To M_BLK - 1
                     If cbdy.bl(no).a.Tp = -1 Then Exit For
                 Next
                 ed_mode = 0
-                If no = 20 Then
-                    MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(20) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If no = M_BLK Then
+                    MessageBox.Show("ﾌﾞﾛｯｸ数が最大値(" & Str(M_BLK) & ")に達しています。" & "これ以上の追加はできません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Dim g2 As Graphics = Graphics.FromImage(Pic_01.Image)
                     Call myPainting(g2)
                     g2.Dispose()

@@ -614,7 +614,6 @@ err_sv:
 
     Private Sub open_Click()
         Dim I, opt_md As Integer
-        Dim add_buff(20) As Integer
 
         ChDrive(CDMB_PATH)
         ChDir(CDMB_PATH)

@@ -104,7 +104,7 @@ ST_DIR:
 
         ' Refreshes CDMB_OPEN_PATH and the menu from the registry before exit.
         Call GetRecentFiles()
-        SaveSetting("Cdmb_win3", "Settings", "VerCheckFlag", g_VerCheckFlag)
+        SaveSetting(ThisApp, "Settings", "VerCheckFlag", g_VerCheckFlag)
 
         'ＨＡＳＰのログアウト処理
         If NetMode = 1 Then
@@ -388,15 +388,15 @@ ST_DIR:
         ' Empty slots are not copied.
         For which As Integer = npos - 1 To 1 Step -1
             KeyName = "RecentFile" & which
-            Value = GetSetting("Cdmb_win3", "Recent Files", KeyName, "")
+            Value = GetSetting(ThisApp, ThisKey, KeyName, "")
             If Value <> "" Then
                 KeyName = "RecentFile" & which + 1
-                SaveSetting("Cdmb_win3", "Recent Files", KeyName, Value)
+                SaveSetting(ThisApp, ThisKey, KeyName, Value)
             End If
         Next which
 
         ' The opened file always becomes the newest entry.
-        SaveSetting("Cdmb_win3", "Recent Files", "RecentFile1", OpenFileName)
+        SaveSetting(ThisApp, ThisKey, "RecentFile1", OpenFileName)
 
     End Sub
 
@@ -409,11 +409,11 @@ ST_DIR:
 
         ' "" = Nothing is True for VB strings, so an empty or missing first entry falls back to
         ' the DATA folder.
-        If GetSetting("Cdmb_win3", "Recent Files", "RecentFile1", "") = Nothing Then
+        If GetSetting(ThisApp, ThisKey, "RecentFile1", "") = Nothing Then
             CDMB_OPEN_PATH = CDMB_PATH + "\DATA"
             Exit Sub
         End If
-        wStr = GetSetting("Cdmb_win3", "Recent Files", "RecentFile1", "")
+        wStr = GetSetting(ThisApp, ThisKey, "RecentFile1", "")
         wLen = Len(wStr)
         ' Value counts the characters after the last backslash. "C:\D\a.cdm" (10 chars) stops at
         ' Value 5, and Left keeps "C:\D\" with its trailing backslash. With no backslash the path
@@ -423,7 +423,7 @@ ST_DIR:
         Next Value
         CDMB_OPEN_PATH = VB.Left(wStr, wLen - Value)
 
-        ValueName = GetAllSettings("Cdmb_win3", "Recent Files")
+        ValueName = GetAllSettings(ThisApp, ThisKey)
         ' GetAllSettings returns a two-column array of name and value. Items are only ever made
         ' visible here, never hidden.
         For Value = 0 To UBound(ValueName)

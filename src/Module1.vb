@@ -99,7 +99,7 @@ Module Module1
         Sub Init()
             ReDim Cx(4)
             ReDim Cy(4)
-            ReDim bl(20)
+            ReDim bl(M_BLK)
         End Sub
     End Structure
     ''' <summary>
@@ -2007,7 +2007,7 @@ Module Module1
         If VER_NO >= 6 Then
             File_msg = Bbj_infile.ReadLine
             mgs = File_msg.Split(",")
-            For i = 0 To 19
+            For i = 0 To M_BLK - 1
                 Blk_Name(i) = mgs(i)
             Next
         Else
@@ -2015,7 +2015,7 @@ Module Module1
             ' slots keep their previous value. Example: types 2, -1, 6, 4 in slots 0 to 3 give
             ' Blk_Name 0, unchanged, 1, 2.
             j = 0
-            For i = 0 To 19
+            For i = 0 To M_BLK - 1
                 If cbdy.bl(i).a.Tp >= 0 Then
                     Blk_Name(i) = j
                     j = j + 1
@@ -2242,7 +2242,7 @@ bblokkerr:
         Dim dkd As Double
         hml = -9999.999
         lml = 9999.999
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp = 6 Then
                 For j = 0 To cbdy.bl(i).b.Np - 1
                     zahyou = cbdy.bl(i).b.y(j) + cbdy.bl(i).b.Gy
@@ -2372,7 +2372,7 @@ bblokkerr:
         ' The blk line is the count of slots whose a.Tp is not -1, not ccnt.blk. Example: three
         ' occupied slots write 3.
         j = 0
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then j = j + 1
         Next i
         bsj_outfile.WriteLine(j)
@@ -2560,11 +2560,11 @@ bblokkerr:
         ' version.
         bbj_outfile.WriteLine("0")
         j = 0
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then j = j + 1
         Next i
         bbj_outfile.WriteLine(j)
-        For k = 0 To 19
+        For k = 0 To M_BLK - 1
             bbj_outfile.WriteLine(cbdy.bl(k).a.Tp)         '一端末ブロック番号
             ' Each slot writes a.Tp and then the record of the variant it selects, in the order
             ' openfile reads them. Every slot is written, and empty ones go through the last
@@ -2966,8 +2966,8 @@ bblokkerr:
             End If
         Next
 
-        For i = 0 To 19
-            If i = 19 Then
+        For i = 0 To M_BLK - 1
+            If i = M_BLK - 1 Then
                 bbj_outfile.WriteLine(Blk_Name(i))
             Else
                 bbj_outfile.Write(Blk_Name(i).ToString + ",")

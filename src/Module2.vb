@@ -38,7 +38,7 @@ Module Module2
         dx_max = -99999
         dy_min = 99999
         dptw = False
-        For ii = 0 To 19
+        For ii = 0 To M_BLK - 1
             ' Finds the rightmost x pixel and the topmost y pixel over Tp 6 and 7 blocks. For Tp 6
             ' this is point 0 offset by Gx/Gy. For Tp 7 it is point 11, the top-left corner that
             ' blk_point sets.
@@ -417,7 +417,7 @@ Module Module2
         Dim myStr As String
         Dim sb As SolidBrush = New SolidBrush(Color.Aqua)
         Dim f As Font = New Font("Arial", 9)
-        For ibn = 0 To 19
+        For ibn = 0 To M_BLK - 1
             If cbdy.bl(ibn).a.Tp = 6 Or cbdy.bl(ibn).a.Tp = 7 Then
                 ' Drawing also writes data. When a Tp 6 or 7 block exists, every x in set 0
                 ' becomes ckjb.x, every x in set 1 becomes ckjb.x + ckjb.b, and the last y of each
@@ -462,7 +462,7 @@ Module Module2
     Public Sub knt_disp(g As System.Drawing.Graphics) 'ﾉｰﾏﾙ
         Dim Blk_Tp As Integer = 0, dx As Long, dy As Long
         ' A slot with any Tp other than -1 counts as present. With none present, nothing is drawn.
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then Blk_Tp = 1
         Next i
         If Blk_Tp = 0 Then Exit Sub
@@ -493,7 +493,7 @@ Module Module2
     ''' </summary>
     Public Sub rwl_disp(g As System.Drawing.Graphics) 'ﾉｰﾏﾙ
         Dim Blk_Tp As Integer = 0, dx As Long, dy As Long, str_Renamed As String, i As Integer
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp <> -1 Then Blk_Tp = 1
         Next i
         If Blk_Tp = 0 Then Exit Sub
@@ -639,7 +639,7 @@ Module Module2
         ' still present afterward means that axis had no points.
         x_min = 9999.9 : x_max = -9999.9 : y_min = 9999.9 : y_max = -9999.9
 
-        For ix = 0 To 19
+        For ix = 0 To M_BLK - 1
             If cbdy.bl(ix).a.Tp = 0 Or cbdy.bl(ix).a.Tp = 6 Then
                 For ip = 0 To cbdy.bl(ix).b.Np - 1
                     If cbdy.bl(ix).b.x(ip) <> 9999 And cbdy.bl(ix).b.y(ip) <> 9999 Then
@@ -776,7 +776,7 @@ Module Module2
         sno = -1
         ritu = gosa
         cpp = gosa * gosa
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             If cbdy.bl(i).a.Tp >= 0 Then
                 If cbdy.bl(i).a.Tp = 0 Or cbdy.bl(i).a.Tp = 1 _
                     Or cbdy.bl(i).a.Tp = 6 Or cbdy.bl(i).a.Tp = 7 Then
@@ -822,7 +822,7 @@ Module Module2
         isw = -1
         ritu = gosa
         cpp = gosa * gosa
-        For ij = 0 To 19
+        For ij = 0 To M_BLK - 1
             ' A negative Bn searches every slot. Otherwise only slot Bn is searched. If nothing is
             ' found, -1 is returned and xx, yy are left as passed in.
             If cbdy.bl(ij).a.Tp >= 0 And (Bn < 0 Or ij = Bn) Then

@@ -239,7 +239,7 @@ Module Module3
         Dim ztp As Integer
         Public Sub Init()
             ' bl has 21 elements, indices 0 to 20, and Cx and Cy have 3 each.
-            ReDim bl(20)
+            ReDim bl(M_BLK)
             ReDim Cx(M_tpb - 1)
             ReDim Cy(M_tpb - 1)
         End Sub

@@ -20,7 +20,7 @@ Module Module4
 	''' <summary>
 	''' bb_blk has 21 elements, indices 0 to 20, and no routine in this module assigns them.
 	''' </summary>
-	Public bb_blk(20) As bks_block
+	Public bb_blk(M_BLK) As bks_block
 	Public bb_cdm(2) As bks_cdm
 	Public bb_etc(2) As bks_etc
 	'

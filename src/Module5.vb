@@ -146,7 +146,7 @@ Module Module5
 
 
         '*glinf.BLK(ｹｰｿﾝ外形)を生成
-        For i = 0 To 19
+        For i = 0 To M_BLK - 1
             Call blk_point(i)
         Next i
 
@@ -517,7 +517,7 @@ Module Module5
         cken.nt = mken(mcnt.knt - 1).nt 'ブロック数
 
         ' Only bl(0) to bl(19) are filled from the file; bl(20) keeps whatever it held after Init.
-        For i = 0 To 20 'ブロック番号
+        For i = 0 To M_BLK 'ブロック番号
             cken.bl(i) = mken(mcnt.knt - 1).bl(i)
         Next i
 
@@ -597,7 +597,7 @@ L4:
         ' Exactly 20 records are always read, whatever mcnt.blk says. i advances only when the
         ' type is not -1. A -1 record therefore takes one line and is overwritten by the next,
         ' which leaves the read blocks packed from index 0.
-        Do Until j > 19
+        Do Until j > M_BLK - 1
             StrLine = rd_str.ReadLine 'タイプ
             cbdy.bl(i).a.Tp = Val(StrLine)
 
@@ -976,7 +976,7 @@ L4:
                 mken(i).mk = Val(StrSpl(4))                      '浮上面の勾配
                 StrLine = rd_str.ReadLine
                 mken(i).nt = Val(StrLine)                      'ブロック数
-                Call OpenDataFile_sub_intA(mken(i).bl, 1 * 20, rd_str)                         'ブロック番号
+                Call OpenDataFile_sub_intA(mken(i).bl, M_BLK, rd_str)                         'ブロック番号
                 StrLine = rd_str.ReadLine
                 StrSpl = StrLine.Split(",")
                 mken(i).dx1 = Val(StrSpl(0))                    '　 不使用

@@ -8,7 +8,7 @@ Module StartUp
         ' GetNetMode は AECPRO.KEY をカレントフォルダから読む
         ChDir(CDMB_PATH)
         SystemVer = My.Application.Info.Version.ToString(3)
-        g_VerCheckFlag = CBool(GetSetting("Cdmb_win3", "Settings", "VerCheckFlag", "False"))
+        g_VerCheckFlag = CBool(GetSetting(ThisApp, "Settings", "VerCheckFlag", "False"))
         ' 起動時に新しいバージョンを確認する: 最新版に更新と同じ AutoVerUp.exe を待つ。3 は AutoVerUp が引き継ぐので終了
         If g_VerCheckFlag Then
             Dim cp As Process = Process.Start("AutoVerUp.exe")
