@@ -119,7 +119,7 @@ Partial Public Class Form1
         Pic_0201.Visible = False
     End Sub
 
-    Private Sub Gpb_0202_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Gpb_0203.MouseMove
+    Private Sub Gpb_0203_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Gpb_0203.MouseMove
         Pic_0202.Visible = False
         Pic_0201.Visible = True
     End Sub
@@ -428,7 +428,7 @@ Partial Public Class Form1
 
         SaveFileDialog1.FileName = "無題"
 
-        'Einstell. übern. chk./ ver.かを保存する
+        '新バージョンを確認するかをメニューに表示する
         MenuItem_NewVer.Checked = g_VerCheckFlag
 
         '履歴を取得する

@@ -137,7 +137,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Opt_0305_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opt_0305.CheckedChanged
-        Const MSG As String = " Handles Opt_0305.CheckedChanged"
 
     End Sub
 
@@ -261,7 +260,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Txt_0810_TextChanged(sender As System.Object, e As System.EventArgs) Handles Txt_0810.TextChanged
-        Const MSG As String = "Txt_0810_TextChanged"
 
     End Sub
 

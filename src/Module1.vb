@@ -2167,19 +2167,19 @@ bblokkerr:
         End If
     End Function
     ''' <summary>
-    ''' Computes the two factors from the angle nfai in degrees: wnq = exp(PAI tan fia) (1 + sin
-    ''' fia) / (1 - sin fia), and wnr = (wnq - 1) tan(1.4 fia). Example: 30 gives wnq about 18.40
+    ''' Computes the two factors from the angle nfai in degrees: wnq = exp(PAI tan fai) (1 + sin
+    ''' fai) / (1 - sin fai), and wnr = (wnq - 1) tan(1.4 fai). Example: 30 gives wnq about 18.40
     ''' and wnr about 15.67. An angle of 0 gives 1 and 0.
     ''' </summary>
     Sub keisan(ByVal nfai As Double, ByRef wnr As Double, ByRef wnq As Double)
-        Dim fia As Double
-        fia = nfai
+        Dim fai As Double
+        fai = nfai
         ' Angles above 40 are evaluated at 40, so any larger angle gives wnq about 64.2 and wnr
         ' about 93.7. Negative angles are passed through unchanged.
-        If fia > 40 Then fia = 40
-        wnq = Math.Exp(PAI * Math.Tan(fia * PAI / 180)) * (1 + Math.Sin(fia * PAI / 180)) / (1 - Math.Sin(fia * PAI / 180))
+        If fai > 40 Then fai = 40
+        wnq = Math.Exp(PAI * Math.Tan(fai * PAI / 180)) * (1 + Math.Sin(fai * PAI / 180)) / (1 - Math.Sin(fai * PAI / 180))
         ' wnq must be computed first because wnr is derived from it.
-        wnr = (wnq - 1) * Math.Tan(1.4 * fia * PAI / 180)
+        wnr = (wnq - 1) * Math.Tan(1.4 * fai * PAI / 180)
     End Sub
     ''' <summary>
     ''' Reads the factors from the fixed-column table CDMB_PATH\sj_keisu instead of computing them.

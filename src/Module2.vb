@@ -1455,9 +1455,7 @@ Module Module2
     ''' its sign tells which way CD turns from AB.
     ''' </summary>
     Public Function funCal_vec2(xa As Double, ya As Double, xb As Double, yb As Double, xc As Double, yc As Double, xd As Double, yd As Double) As Double
-        Dim vec_C As Double
-        vec_C = (xb - xa) * (yd - yc) - (yb - ya) * (xd - xc)
-        Return vec_C
+        Return (xb - xa) * (yd - yc) - (yb - ya) * (xd - xc)
     End Function
     ''' <summary>
     ''' Sets the label point that blkno_dsp draws at and sel_pnt picks by.
